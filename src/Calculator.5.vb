@@ -266,7 +266,7 @@ errortrap:
 				' Only one E is allowed per number.
 				If callanswer = 0 Then
 					Call inputsupport()
-					Display.Text = Display.Text & "E"
+					If eror = 0 Then Display.Text = Display.Text & "E"
 					decimalcount = 1
 					digitcount = 1
 				End If
@@ -379,6 +379,7 @@ errortrap:
 			
 			If digitcount = 0 Then
 				Call inputsupport()
+				If eror <> 0 Then Exit Sub
 				Select Case Me.constants_Renamed.Text
 					
 					'pai
@@ -599,7 +600,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "0"
+			If eror = 0 Then Display.Text = Display.Text & "0"
 		End If
 		
 	End Sub
@@ -608,7 +609,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "1"
+			If eror = 0 Then Display.Text = Display.Text & "1"
 		End If
 		
 	End Sub
@@ -617,7 +618,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "2"
+			If eror = 0 Then Display.Text = Display.Text & "2"
 		End If
 		
 	End Sub
@@ -626,7 +627,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "3"
+			If eror = 0 Then Display.Text = Display.Text & "3"
 		End If
 		
 	End Sub
@@ -635,7 +636,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "4"
+			If eror = 0 Then Display.Text = Display.Text & "4"
 		End If
 		
 	End Sub
@@ -644,7 +645,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "5"
+			If eror = 0 Then Display.Text = Display.Text & "5"
 		End If
 		
 	End Sub
@@ -653,7 +654,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "6"
+			If eror = 0 Then Display.Text = Display.Text & "6"
 		End If
 		
 	End Sub
@@ -662,7 +663,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "7"
+			If eror = 0 Then Display.Text = Display.Text & "7"
 		End If
 		
 	End Sub
@@ -671,7 +672,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "8"
+			If eror = 0 Then Display.Text = Display.Text & "8"
 		End If
 		
 	End Sub
@@ -680,7 +681,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
-			Display.Text = Display.Text & "9"
+			If eror = 0 Then Display.Text = Display.Text & "9"
 		End If
 		
 	End Sub
@@ -720,6 +721,7 @@ errortrap:
 		
 		If eror = 0 Then
 			Call inputsupport()
+			If eror <> 0 Then Exit Sub
 			' With nothing typed, a "0" is put in first, so "." shows as "0.". decimalcount then
 			' blocks a second point.
 			If digitcount = 0 Then

@@ -58,7 +58,7 @@ Partial Friend Class Calculator
 	End Sub
 	Private Sub inputsupport()
 		If EULA1.EULAaccept.Checked = False Then
-			'just quit
+			'just quit: the callers check eror before they write to the display
 			eror = 1
 			Display.Text = ""
 			Exit Sub 'paranoid?
