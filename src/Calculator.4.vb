@@ -201,6 +201,22 @@ nofile:
 
         eror = 1
     End Sub
+    Private Sub Savetape_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Savetape.Click
+        On Error GoTo nofile
+        FileOpen(2, "tapelist.txt", OpenMode.Output)
+        On Error GoTo 0
+        ' The layout loadtape_Click reads back. WriteLine quotes each entry, so Input reads an
+        ' entry that holds a comma whole.
+        WriteLine(2, rw - 1, overlongs)
+        For i = 0 To rw - 1
+            WriteLine(2, tapelist(i))
+        Next
+        FileClose(2)
+        Exit Sub
+nofile:
+        Display.Text = "No C: drive"
+        eror = 1
+    End Sub
     Private Sub memdown_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles memdown.Click
         If eror = 0 Then
             ' This steps down one register, and 0 wraps round to 9.
