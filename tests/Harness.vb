@@ -66,6 +66,11 @@ Public MustInherit Class CalculatorTest
 		Next
 	End Sub
 
+	' Raises a control's mouse event, as the user's mouse does.
+	Friend Shared Sub UserEvent(ByVal control As Control, ByVal handler As String, ByVal args As EventArgs)
+		GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {args})
+	End Sub
+
 	Friend ReadOnly Property Shown As String
 		Get
 			Return Calc.Display.Text.Trim()
