@@ -55,11 +55,8 @@ Partial Friend Class Calculator
 		PrintLine(1, runningtotal)
 		' An empty operation is saved as "z" so the field is never blank. loadLoad_Click turns "z"
 		' back into "".
-		If operation = "" Then
-			operation = "z"
-		End If
 		PrintLine(1, opp)
-		PrintLine(1, operation)
+		PrintLine(1, IIf(operation = "", "z", operation))
 		PrintLine(1, tapeback)
 		PrintLine(1, firstnumbersquared)
 		PrintLine(1, Display.Text)

@@ -44,6 +44,8 @@ Partial Class Calculator
 					' stored for the non-"Real" path.
 					If Math.Abs(CDbl(Display.Text)) <= 1e+15 Then
 						secondnumberc = CDec(Display.Text)
+						' The percent key has already made the second operand.
+						If precent <> 0 Then secondnumberc = CDec(secondnumber)
 					Else
 						secondnumberc = 0
 					End If
@@ -406,6 +408,7 @@ Partial Class Calculator
 		closepare = 1
 		digitcount = stackdigitcount(stackpost)
 		firstnumber = stack(stackpost)
+		firstnumberc = stack(stackpost)
 		operation = stackop(stackpost)
 		runningtotal = stackrt(stackpost)
 		tapelist(rw) = spaces & "]"

@@ -66,6 +66,8 @@ Public Class MemoryTests
 		Calc.Display.Text = "rent"
 		Calc.setmemory.PerformClick()
 		Calc.SaveMemory.PerformClick()
+		Keys("15%")
+		Assert.Equal("   15 %", Tape.Last())
 		Calc.Dispose()
 		Start()
 		Calc.Loadload.PerformClick()
