@@ -151,10 +151,10 @@ Partial Friend Class Calculator
 					Display.Text = CDbl(Display.Text) * 180 / 3.1415926536
 					degback = 1
 				Else
-					' Above the unit range the sum starts at 1.5707963268 and adds alternating
-					' 1/(i*u^i) terms, first negative: pi/2 - 1/u + 1/(3u^3) - ...
+					' Above the unit range the sum starts at pi/2 with the sign of u and adds
+					' alternating 1/(i*u^i) terms, first negative: pi/2 - 1/u + 1/(3u^3) - ...
 					u = CDbl(Display.Text)
-					triganswer = 1.5707963268
+					triganswer = Math.Sign(u) * 1.5707963268
 					i = 1
 					k = 2
 					v = 0.5
@@ -250,10 +250,10 @@ Partial Friend Class Calculator
 					Display.Text = Str(triganswer)
 				Else
 					u = CDbl(Display.Text)
-					triganswer = Math.Log(2 * CDbl(Display.Text))
+					triganswer = Math.Log(2 * Math.Abs(u))
 					i = 2
-					' k = 3 leaves the first term positive, giving ln(2u) + (1/2)/(2u^2) -
-					' (3/8)/(4u^4) + ...
+					' k = 3 leaves the first term positive, giving ln(2|u|) + (1/2)/(2u^2) -
+					' (3/8)/(4u^4) + ..., which takes the sign of u below.
 					k = 3
 					v = 0.5
 					Do While v <> triganswer
@@ -275,7 +275,7 @@ Partial Friend Class Calculator
 						i = i + 2
 						k = k + 1
 					Loop 
-					Display.Text = Str(triganswer)
+					Display.Text = Str(Math.Sign(u) * triganswer)
 				End If
 			Case "tnh-1"
 				If (CDbl(Display.Text) ^ 2 < 1) Then

@@ -44,6 +44,19 @@ Public Class FunctionTests
 	End Sub
 
 	<Fact>
+	Public Sub InverseTangentAndSinhKeepTheSignAboveTheUnitRange()
+		For Each item In {Tuple.Create(5, "2", "63.434949°"), Tuple.Create(0, "-2", "-63.434949°"), Tuple.Create(5, "-2", "-1.443635")}
+			For press = 1 To item.Item1
+				Calc.trigonometry.PerformClick()
+			Next
+			Keys(item.Item2.TrimStart("-"c))
+			If item.Item2.StartsWith("-") Then Calc.plusminus.PerformClick()
+			Calc.trigfunction.PerformClick()
+			Assert.EndsWith("(= " & item.Item3 & ")", Tape.Last())
+		Next
+	End Sub
+
+	<Fact>
 	Public Sub HyperbolicFunctionsAndTheirInverses()
 		For Each item In {Tuple.Create(6, "0", "1"), Tuple.Create(1, "1", "1.175201"), Tuple.Create(2, "1.543081", "1"), Tuple.Create(1, "1.175201", "1"), Tuple.Create(1, "0.761594", "1")}
 			For press = 1 To item.Item1
