@@ -264,8 +264,10 @@ Partial Friend Class Calculator
 		Dim State As String
 		Dim TempNum As String
 		If eror <> 0 Then Exit Sub
-		wiidth = Len(Display.Text)
+		' A result from Str has a leading space, which is dropped so the result is negated too.
 		TempNum = Trim(Display.Text)
+		Display.Text = TempNum
+		wiidth = Len(Display.Text)
 		' A leading "." gets a "0" so it compares as a number. For example ".5" becomes "0.5" and
 		' goes to the Is > "0" branch, giving "-0.5". Without it, ".5" would lose its first
 		' character and become "5".

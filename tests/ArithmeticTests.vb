@@ -29,6 +29,8 @@ Public Class ArithmeticTests
 		Keys("12+30=")
 		Assert.Equal("42", Shown)
 		Assert.Equal({"   12", "+ 30", "   -----------", "=    42", "  "}, Tape)
+		Calc.plusminus.PerformClick()
+		Assert.Equal("-42", Shown)
 		Keys("50-8*2/4=")
 		Assert.Equal("21", Shown)
 	End Sub
