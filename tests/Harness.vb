@@ -66,6 +66,25 @@ Public MustInherit Class CalculatorTest
 		Next
 	End Sub
 
+	' Enters each value and presses the data key after it, as for Lreg and Mreg.
+	Friend Sub Enter(ByVal dataKey As Button, ByVal ParamArray values As String())
+		For Each value As String In values
+			Keys(value)
+			dataKey.PerformClick()
+		Next
+	End Sub
+
+	' Steps a function key's caption with its ^ key, enters the value (a leading "-" with +/-)
+	' and presses the function key.
+	Friend Sub Apply(ByVal steps As Integer, ByVal up As Button, ByVal value As String, ByVal functionKey As Button)
+		For press = 1 To steps
+			up.PerformClick()
+		Next
+		Keys(value.TrimStart("-"c))
+		If value.StartsWith("-") Then Calc.plusminus.PerformClick()
+		functionKey.PerformClick()
+	End Sub
+
 	' Raises a control's mouse event, as the user's mouse does.
 	Friend Shared Sub UserEvent(ByVal control As Control, ByVal handler As String, ByVal args As EventArgs)
 		GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {args})

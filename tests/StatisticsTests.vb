@@ -36,10 +36,7 @@ Public Class StatisticsTests
 	<Fact>
 	Public Sub LinearRegressionFitsAndPredicts()
 		Calc.regression.PerformClick()
-		For Each value As String In {"1", "2", "2", "4", "3", "6"}
-			Keys(value)
-			Calc.regression.PerformClick()
-		Next
+		Enter(Calc.regression, "1", "2", "2", "4", "3", "6")
 		Assert.Contains("m= 2   b= 0", Tape)
 		Keys("5=")
 		Assert.Equal("X= 5:  Y= 10", Tape.Last())
@@ -48,10 +45,7 @@ Public Class StatisticsTests
 	<Fact>
 	Public Sub MultipleRegressionFitsAndPredicts()
 		Calc.multipleregression.PerformClick()
-		For Each value As String In {"1", "2", "9", "2", "1", "8", "3", "3", "15", "4", "1", "9"}
-			Keys(value)
-			Calc.multipleregression.PerformClick()
-		Next
+		Enter(Calc.multipleregression, "1", "2", "9", "2", "1", "8", "3", "3", "15", "4", "1", "9")
 		Assert.Contains(" m1=1.0185 m2=3.1852", Tape)
 		Assert.Contains(" b=2.1296 std.er.=0.9526", Tape)
 		Keys("=1=2=")

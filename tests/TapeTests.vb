@@ -49,10 +49,7 @@ Public Class TapeTests
 		Assert.Equal("No tape saved.", Shown)
 		Calc.clear.PerformClick()
 		Calc.multipleregression.PerformClick()
-		For Each value As String In {"1", "2", "9", "2", "1", "8", "3", "3", "15"}
-			Keys(value)
-			Calc.multipleregression.PerformClick()
-		Next
+		Enter(Calc.multipleregression, "1", "2", "9", "2", "1", "8", "3", "3", "15")
 		Keys("=1=2=")
 		Dim saved As String() = Tape
 		Assert.Contains("X1=1, X2=2", saved)
