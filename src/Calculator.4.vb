@@ -195,6 +195,8 @@ continuation2:
         scrollused = 1
         scrolopen()
         writeout()
+        ' The tape is shown down to the last loaded entry, and rw then steps past it.
+        rw = rw + 1
         Exit Sub
 nofile:
         Display.Text = "No tape saved."

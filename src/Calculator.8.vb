@@ -305,10 +305,6 @@ loaderror:
 				papertape.Items.Add(tapelist(i))
 			End If
 		Next 
-		If vv <> 0 Then
-			rw = rw + 1
-			vv = 0
-		End If
 	End Sub
 	
 	Private Sub scrolopen()

@@ -57,5 +57,14 @@ Public Class TapeTests
 		Calc.ClearList.PerformClick()
 		Calc.loadtape.PerformClick()
 		Assert.Equal(saved, Tape)
+		Calc.clear.PerformClick()
+		Calc.ClearList.PerformClick()
+		Calc.Display.Text = "Rent"
+		Calc.labelcmd.PerformClick()
+		Calc.Savetape.PerformClick()
+		Calc.ClearList.PerformClick()
+		Calc.loadtape.PerformClick()
+		Keys("5+")
+		Assert.Equal({"Rent", "   5"}, Tape)
 	End Sub
 End Class
