@@ -5,7 +5,7 @@
 Public MustInherit Class CalculatorTest
 	Implements IDisposable
 
-	Friend ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+	Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 	Private ReadOnly startFolder As String = Environment.CurrentDirectory
 	Friend Calc As Calculator
 
@@ -18,7 +18,7 @@ Public MustInherit Class CalculatorTest
 	End Sub
 
 	' Shows the calculator; its Load shows the licence agreement, which the user accepts.
-	Friend Function Start() As Calculator
+	Friend Sub Start()
 		Using OnDialog(Of EULA)(Sub(dialog)
 			dialog.EULAaccept.PerformClick()
 			dialog.OKButton.PerformClick()
@@ -26,8 +26,7 @@ Public MustInherit Class CalculatorTest
 			Calc = New Calculator()
 			Calc.Show()
 		End Using
-		Return Calc
-	End Function
+	End Sub
 
 	' Runs the action on the dialog of type T once it shows, from inside its modal loop.
 	Friend Shared Function OnDialog(Of T As Form)(ByVal action As Action(Of T)) As Timer
