@@ -298,14 +298,15 @@ Error_Renamed:
 				End If
 			End If
 		Next 
-		' With no number in memory, "add" appends the display text after a space and "sub" puts it
-		' in front.
+		' With no number in memory, "add" appends the display text after a space and "sub" puts it,
+		' negated, in front.
 		If Lastnumber = 0 Then
 			If addorsub = "add" Then
 				memory(memset) = memory(memset) & " " & Trim(Display.Text)
 			End If
 			If addorsub = "sub" Then
-				memory(memset) = Trim(Display.Text) & " " & memory(memset)
+				Call processnumber(Str(-CDbl(Display.Text)))
+				memory(memset) = stump & " " & memory(memset)
 			End If
 		Else
 			If Lastnumber = 1 Then

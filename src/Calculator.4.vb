@@ -129,6 +129,10 @@ setup:
                 operationexecute = 1
                 GoTo continuation2
             End If
+        Else
+            Display.Text = "Re-enter."
+            operationexecute = 1
+            GoTo continuation2
         End If
         ' This predicts Y from the last linear fit. For a = 1, b = 2 and X = 3, Y = 7.
         y = a + (b * CDbl(Display.Text))
@@ -176,10 +180,8 @@ continuation2:
     End Sub
     Public Sub loadtape_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles loadtape.Click
         On Error GoTo nofile
-        ' Only a failure to open the file reaches nofile. Read errors after this are not handled
-        ' here.
+        ' A failure to open or to read the file reaches nofile, which closes it.
         FileOpen(2, "tapelist.txt", OpenMode.Input)
-        On Error GoTo 0
         ' File layout: the last index vv, then a count added to overlongs, then entries 0 to vv.
         Input(2, vv)
         Dim bb As Integer
@@ -191,6 +193,7 @@ continuation2:
         Next
         ' With no arguments FileClose closes every open file.
         FileClose()
+        On Error GoTo 0
         rw = rw + vv
         scrollused = 1
         scrolopen()
@@ -199,6 +202,7 @@ continuation2:
         rw = rw + 1
         Exit Sub
 nofile:
+        FileClose()
         Display.Text = "No tape saved."
 
         eror = 1
@@ -206,7 +210,6 @@ nofile:
     Private Sub Savetape_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Savetape.Click
         On Error GoTo nofile
         FileOpen(2, "tapelist.txt", OpenMode.Output)
-        On Error GoTo 0
         ' The layout loadtape_Click reads back. WriteLine quotes each entry, so Input reads an
         ' entry that holds a comma whole.
         WriteLine(2, rw - 1, overlongs)
@@ -216,6 +219,7 @@ nofile:
         FileClose(2)
         Exit Sub
 nofile:
+        FileClose(2)
         Display.Text = "No C: drive"
         eror = 1
     End Sub

@@ -152,6 +152,7 @@ Partial Friend Class Calculator
 22: 
 			Mem.Items.Clear()
 			Mem.Items.Add(" " & memory(memset))
+			digitcount = 0
 			
 			On Error GoTo 0
 			
@@ -237,6 +238,7 @@ errortrap:
 			
 			Mem.Items.Clear()
 			Mem.Items.Add(" " & memory(memset))
+			digitcount = 0
 			
 		End If
 		
@@ -333,8 +335,8 @@ errortrap:
 		callanswer2 = findposition
 		callanswer1 = 0
 		letter = "-"
-		Call findlett()
-		callanswer1 = findletter
+		Call findpos()
+		callanswer1 = findposition
 		callanswer3 = 0
 		letter = "+"
 		Call findpos()
@@ -349,8 +351,8 @@ errortrap:
 		
 		If callanswer2 <> 0 Then
 			
-			' callanswer1 looks for "-" anywhere in the text, not only after the E.
-			If callanswer1 = 0 Then
+			' callanswer1 is the last "-", so a "-" before the E is the mantissa's sign.
+			If callanswer1 < callanswer2 Then
 				
 				disp = VB.Left(Display.Text, callanswer2)
 				disp2 = VB.Right(Display.Text, Len(Display.Text) - callanswer2)
@@ -689,10 +691,9 @@ errortrap:
 	Private Sub ClearList_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ClearList.Click
 		
 		On Error GoTo errortrap
-		' The relative path resolves against the working directory. Only the open is trapped, and
-		' a failure latches eror.
+		' The relative path resolves against the working directory. A failure to open or write
+		' closes the file and latches eror.
 		FileOpen(1, "papertape-archive.txt", OpenMode.Append)
-		On Error GoTo 0
 		
 		For i = 0 To rw - 1
 			
@@ -703,6 +704,7 @@ errortrap:
 		
 		' FileClose with no arguments closes every open file, not only file 1.
 		FileClose()
+		On Error GoTo 0
 		
 		papertape.Items.Clear()
 		rw = 0
@@ -712,6 +714,7 @@ errortrap:
 		
 		Exit Sub
 errortrap: 
+		FileClose()
 		Display.Text = "No C: drive"
 		eror = 1
 		

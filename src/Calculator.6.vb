@@ -185,13 +185,13 @@ Partial Friend Class Calculator
 			Case "tanh"
 				Display.Text = (Math.Exp(CDbl(Display.Text)) - Math.Exp(-1 * CDbl(Display.Text))) / (Math.Exp(CDbl(Display.Text)) + Math.Exp(-1 * CDbl(Display.Text)))
 			Case "csh-1"
-				If (CDbl(Display.Text) ^ 2 > 1) Then
+				If (CDbl(Display.Text) > 1) Then
 					u = CDbl(Display.Text)
 					' This computes ln(2u) - (1/2)/(2u^2) - (3/8)/(4u^4) - ...; the coefficients
 					' come from the same odd-over-even product, here starting at j = i.
 					triganswer = Math.Log(2 * (u))
 					i = 2
-					' Because |u| > 1, ln(2u) exceeds ln 2, so the sentinel 0.5 always differs
+					' Because u > 1, ln(2u) exceeds ln 2, so the sentinel 0.5 always differs
 					' from the first sum.
 					v = 0.5
 					Do While v <> triganswer
@@ -423,6 +423,10 @@ Partial Friend Class Calculator
 				Display.Text = Int(CDbl(Display.Text))
 				If CDbl(Display.Text) = 0 Then
 					Display.Text = 1
+				ElseIf CDbl(Display.Text) < 0 Then
+					Display.Text = "Error"
+					eror = 1
+					Exit Sub
 				Else
 					factorial = 1
 					For i = 1 To CInt(CDbl(Display.Text))
@@ -504,7 +508,8 @@ Partial Friend Class Calculator
 			runner = ""
 			runner2 = ""
 			digitcount = 1
-			
+			If store <> "" Then Conversion_Renamed.Text = store
+			store = ""
 			Call expbox()
 			Exit Sub
 		End If

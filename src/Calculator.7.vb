@@ -44,12 +44,12 @@ Partial Friend Class Calculator
 				Conversion_Renamed.Text = "p>k"
 			Case "r>°"
 				Conversion_Renamed.Text = "°>r"
-			Case "J>c"
-				Conversion_Renamed.Text = "r>°"
 			Case "c>J"
-				Conversion_Renamed.Text = "J>c"
-			Case "a>P"
+				Conversion_Renamed.Text = "r>°"
+			Case "J>c"
 				Conversion_Renamed.Text = "c>J"
+			Case "a>P"
+				Conversion_Renamed.Text = "J>c"
 			Case "P>a"
 				Conversion_Renamed.Text = "a>P"
 			Case "dms"
@@ -309,7 +309,6 @@ Partial Friend Class Calculator
 		' meaning of each line rests on its position. Adding, removing or reordering a PrintLine
 		' shifts every later value for whatever reads this file back.
 		FileOpen(1, "papertape calculator data.txt", OpenMode.Output)
-		On Error GoTo 0
 		i = 0
 		Do While i <= 9
 			PrintLine(1, memory(i))
@@ -379,6 +378,7 @@ Partial Friend Class Calculator
 		FileClose()
 		End
 none:
+		FileClose()
 		Display.Text = "No C: drive"
 		eror = 1
 	End Sub

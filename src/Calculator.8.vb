@@ -10,9 +10,7 @@ Partial Friend Class Calculator
 		' The save format is positional. loadLoad_Click must Input every field in exactly this
 		' order and count, including the fields written twice.
 		FileOpen(1, "papertape calculator data.txt", OpenMode.Output)
-		' From here on, errors are no longer sent to ebror. Only the failure to open the file
-		' shows the message and sets eror.
-		On Error GoTo 0
+		' A failure to open or to write the file reaches ebror, which closes it.
 		i = 0
 		' Memory has ten slots, 0 to 9. The mean and regression arrays are written from index 1 up
 		' to their counts.
@@ -85,6 +83,7 @@ Partial Friend Class Calculator
 		FileClose()
 		Exit Sub
 ebror: 
+		FileClose()
 		Display.Text = "No C: drive"
 		eror = 1
 	End Sub
@@ -96,7 +95,6 @@ ebror:
 	Sub loadLoad_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Loadload.Click
 		On Error GoTo loaderror
 		FileOpen(1, "papertape calculator data.txt", OpenMode.Input)
-		On Error GoTo 0
 		i = 0
 		Do 
 			Input(1, memory(i))
@@ -165,6 +163,7 @@ ebror:
 		Input(1, ebox.Visible)
 		Input(1, meen)
 		FileClose()
+		On Error GoTo 0
 		' Mark regression data as present when the loaded counts are nonzero.
 		If n1 > 0 Then
 			replay = 1
@@ -178,6 +177,7 @@ ebror:
 		Mem.Items.Add("  " & VB6.Format(memory(memset)))
 		Exit Sub
 loaderror: 
+		FileClose()
 		Display.Text = "No data."
 		eror = 1
 	End Sub
@@ -589,7 +589,7 @@ ebror:
 			' Example: a running total of 2 with 3 entered gives 2 ^ 3 = 8, which is then shown on
 			' the display.
 			firstnumber = firstnumber ^ CDbl(Display.Text)
-			If System.Math.Abs(firstnumber + CDbl(Display.Text)) <= 1.0E+15 Then
+			If System.Math.Abs(firstnumber) <= 1.0E+15 Then
 				firstnumberc = firstnumberc ^ CDbl(Display.Text)
 			Else
 				firstnumberc = 0

@@ -243,6 +243,8 @@ Partial Class Calculator
 							Else
 								savver = Str(System.Math.Round(DT, CInt(Decimalplaces.Text)))
 							End If
+						Else
+							savver = Str(System.Math.Round(DT, CInt(Decimalplaces.Text)))
 						End If
 					Else
 						savver = Str(System.Math.Round(answerc, CInt(Decimalplaces.Text)))

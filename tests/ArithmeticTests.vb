@@ -22,6 +22,12 @@ Public Class ArithmeticTests
 		Assert.Equal("2E-3", Shown)
 		Keys("+1=")
 		Assert.Equal("1.002", Shown)
+		Keys("2")
+		Calc.plusminus.PerformClick()
+		Calc.exponent.PerformClick()
+		Keys("3")
+		Calc.negexp.PerformClick()
+		Assert.Equal("-2E-3", Shown)
 	End Sub
 
 	<Fact>

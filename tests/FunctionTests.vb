@@ -17,7 +17,7 @@ Public Class FunctionTests
 
 	<Fact>
 	Public Sub InverseFunctionsNameTheirDomain()
-		For Each item In {Tuple.Create(4, "2", "value^2 > 1"), Tuple.Create(1, "1", "value^2 = 1"), Tuple.Create(4, "0.5", "value^2 < 1"), Tuple.Create(2, "1", "value^2 > 1")}
+		For Each item In {Tuple.Create(4, "2", "value^2 > 1"), Tuple.Create(1, "1", "value^2 = 1"), Tuple.Create(4, "0.5", "value^2 < 1"), Tuple.Create(0, "-2", "value^2 < 1"), Tuple.Create(2, "1", "value^2 > 1")}
 			Apply(item.Item1, Calc.trigonometry, item.Item2, Calc.trigfunction)
 			Assert.Equal(item.Item3, Shown)
 			Calc.clear.PerformClick()
@@ -50,6 +50,9 @@ Public Class FunctionTests
 		Next
 		Calc.conversionreverse.PerformClick()
 		Assert.Equal("P>a", Calc.Conversion_Renamed.Text)
+		Calc.regression.PerformClick()
+		Apply(7, Calc.ConversionAdv, "212", Calc.Conversion_Renamed)
+		Assert.Equal("°F>C", Calc.Conversion_Renamed.Text)
 	End Sub
 
 	<Fact>

@@ -7,6 +7,9 @@ Public Class MemoryTests
 
 	<Fact>
 	Public Sub SlotsStoreRecallAddAndSubtract()
+		Keys("5")
+		Calc.submemory.PerformClick()
+		Assert.Equal("-5", Calc.Mem.Items(0).ToString().Trim())
 		Keys("12")
 		Calc.setmemory.PerformClick()
 		Keys("3")
@@ -57,6 +60,9 @@ Public Class MemoryTests
 
 	<Fact>
 	Public Sub SaveMemoryAndLoadMemoryKeepTheSlots()
+		Calc.Loadload.PerformClick()
+		Assert.Equal("No data.", Shown)
+		File.WriteAllLines("papertape calculator data.txt", {"7", "8"})
 		Calc.Loadload.PerformClick()
 		Assert.Equal("No data.", Shown)
 		Calc.clear.PerformClick()

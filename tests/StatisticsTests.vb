@@ -31,6 +31,11 @@ Public Class StatisticsTests
 		Keys("2=")
 		Assert.Equal("1102.5", Shown)
 		Assert.Contains("=   $  1102.5   balance.", Tape)
+		Keys("2000+5")
+		Calc.Interest.PerformClick()
+		Calc.chkcurrency.PerformClick()
+		Keys("2=")
+		Assert.Equal("2205", Shown)
 	End Sub
 
 	<Fact>
@@ -40,6 +45,10 @@ Public Class StatisticsTests
 		Assert.Contains("m= 2   b= 0", Tape)
 		Keys("5=")
 		Assert.Equal("X= 5:  Y= 10", Tape.Last())
+		Keys("5")
+		Calc.backspace.PerformClick()
+		Keys("=")
+		Assert.Equal("Re-enter.", Shown)
 	End Sub
 
 	<Fact>
