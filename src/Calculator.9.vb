@@ -234,15 +234,11 @@ Partial Class Calculator
 					End If
 					dtdt = 0
 					If chkcurrency.Text = "Real" Then
-						If rate_Renamed = 0 Then
-							' And binds tighter than Or. Values above a million (below 1e15) and
-							' non-zero magnitudes under 0.01 go to formator. Everything else is
-							' rounded to Decimalplaces.
-							If DT > 1000000 And DT < 1e+15 Or Math.Abs(DT) > 0 And Math.Abs(DT) < 0.01 Then
-								formator()
-							Else
-								savver = Str(System.Math.Round(DT, CInt(Decimalplaces.Text)))
-							End If
+						' And binds tighter than Or. With no interest rate, values above a million
+						' (below 1e15) and non-zero magnitudes under 0.01 go to formator. Everything
+						' else, an interest balance included, is rounded to Decimalplaces.
+						If rate_Renamed = 0 And (DT > 1000000 And DT < 1e+15 Or Math.Abs(DT) > 0 And Math.Abs(DT) < 0.01) Then
+							formator()
 						Else
 							savver = Str(System.Math.Round(DT, CInt(Decimalplaces.Text)))
 						End If
