@@ -134,7 +134,7 @@ Partial Friend Class Calculator
 		End If
 	End Sub
 	Private Sub check100()
-		On Error GoTo Error_Renamed
+		On Error GoTo errortrap
 		goeror = 0
 		' Val reads only the leading numeric part, so text such as "Error" counts as 0 and passes.
 		If System.Math.Abs(Val(Display.Text)) >= 1.0E+100 Then
@@ -144,7 +144,7 @@ Partial Friend Class Calculator
 		End If
 		On Error GoTo 0
 		Exit Sub
-Error_Renamed: 
+errortrap: 
 		Display.Text = "Error"
 		' The string "false" converts to Boolean False.
 		ebox.Visible = "false"
@@ -363,7 +363,7 @@ Error_Renamed:
 		Dim secondnonum As Integer
 		Dim lenof As Integer
 		Dim Lastnumber As Integer
-		On Error GoTo Error_Renamed
+		On Error GoTo errortrap
 		If eror = 0 Then
 			Dim effect As String
 			effect = ""
@@ -440,7 +440,7 @@ Error_Renamed:
 			memred = ""
 		End If
 		Exit Sub
-Error_Renamed: 
+errortrap: 
 		Display.Text = "Error"
 		ebox.Visible = "false"
 		eror = 1

@@ -7,7 +7,7 @@ Partial Friend Class Calculator
 	''' </summary>
 	Public WithEvents squareroot As System.Windows.Forms.Button
 	Public WithEvents inverse As System.Windows.Forms.Button
-	Public WithEvents Exit_Renamed As System.Windows.Forms.Button
+	Public WithEvents ExitButton As System.Windows.Forms.Button
 	Public WithEvents backspace As System.Windows.Forms.Button
 	Public WithEvents Scrolltape As System.Windows.Forms.VScrollBar
 	Public WithEvents Savetape As System.Windows.Forms.Button
@@ -22,7 +22,7 @@ Partial Friend Class Calculator
 	Public WithEvents ClearList As System.Windows.Forms.Button
 	Public WithEvents plusminus As System.Windows.Forms.Button
 	Public WithEvents bttn0 As System.Windows.Forms.Button
-	Public WithEvents decimal_Renamed As System.Windows.Forms.Button
+	Public WithEvents decimalpoint As System.Windows.Forms.Button
 	Public WithEvents equal As System.Windows.Forms.Button
 	Public WithEvents bttn1 As System.Windows.Forms.Button
 	Public WithEvents bttn2 As System.Windows.Forms.Button

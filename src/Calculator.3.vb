@@ -8,14 +8,14 @@ Partial Friend Class Calculator
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Calculator))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.multipleregression = New System.Windows.Forms.Button
-        Me.Conversion_Renamed = New System.Windows.Forms.Button
+        Me.Conversion = New System.Windows.Forms.Button
         Me.regression = New System.Windows.Forms.Button
         Me.mean = New System.Windows.Forms.Button
         Me.Interest = New System.Windows.Forms.Button
         Me.konstant = New System.Windows.Forms.Button
         Me.ythpower = New System.Windows.Forms.Button
         Me.trigfunction = New System.Windows.Forms.Button
-        Me.constants_Renamed = New System.Windows.Forms.Button
+        Me.constants = New System.Windows.Forms.Button
         Me.X2function = New System.Windows.Forms.Button
         Me.squareroot = New System.Windows.Forms.Button
         Me.inverse = New System.Windows.Forms.Button
@@ -36,7 +36,7 @@ Partial Friend Class Calculator
         Me.labelcmd = New System.Windows.Forms.Button
         Me.chkcurrency = New System.Windows.Forms.Button
         Me.Decimalplaces = New System.Windows.Forms.TextBox
-        Me.Exit_Renamed = New System.Windows.Forms.Button
+        Me.ExitButton = New System.Windows.Forms.Button
         Me.Scrolltape = New System.Windows.Forms.VScrollBar
         Me.Savetape = New System.Windows.Forms.Button
         Me.exponent = New System.Windows.Forms.Button
@@ -49,7 +49,7 @@ Partial Friend Class Calculator
         Me.negexp = New System.Windows.Forms.Button
         Me.plusminus = New System.Windows.Forms.Button
         Me.bttn0 = New System.Windows.Forms.Button
-        Me.decimal_Renamed = New System.Windows.Forms.Button
+        Me.decimalpoint = New System.Windows.Forms.Button
         Me.equal = New System.Windows.Forms.Button
         Me.bttn1 = New System.Windows.Forms.Button
         Me.bttn2 = New System.Windows.Forms.Button
@@ -98,20 +98,20 @@ Partial Friend Class Calculator
         Me.multipleregression.Text = "Mreg"
         Me.ToolTip1.SetToolTip(Me.multipleregression, "Multiple Regression.")
         '
-        'Conversion_Renamed
+        'Conversion
         '
-        Me.Conversion_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.Conversion_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Conversion_Renamed.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Conversion_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Conversion_Renamed.Location = New System.Drawing.Point(232, 216)
-        Me.Conversion_Renamed.Name = "Conversion_Renamed"
-        Me.Conversion_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Conversion_Renamed.Size = New System.Drawing.Size(33, 25)
-        Me.Conversion_Renamed.TabIndex = 56
-        Me.Conversion_Renamed.TabStop = False
-        Me.Conversion_Renamed.Text = "log"
-        Me.ToolTip1.SetToolTip(Me.Conversion_Renamed, "Conversion Functions")
+        Me.Conversion.BackColor = System.Drawing.SystemColors.Control
+        Me.Conversion.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Conversion.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Conversion.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Conversion.Location = New System.Drawing.Point(232, 216)
+        Me.Conversion.Name = "Conversion"
+        Me.Conversion.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Conversion.Size = New System.Drawing.Size(33, 25)
+        Me.Conversion.TabIndex = 56
+        Me.Conversion.TabStop = False
+        Me.Conversion.Text = "log"
+        Me.ToolTip1.SetToolTip(Me.Conversion, "Conversion Functions")
         '
         'regression
         '
@@ -203,20 +203,20 @@ Partial Friend Class Calculator
         Me.trigfunction.Text = "cos"
         Me.ToolTip1.SetToolTip(Me.trigfunction, "Trigonometric Functions")
         '
-        'constants_Renamed
+        'constants
         '
-        Me.constants_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.constants_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.constants_Renamed.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.constants_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.constants_Renamed.Location = New System.Drawing.Point(264, 216)
-        Me.constants_Renamed.Name = "constants_Renamed"
-        Me.constants_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.constants_Renamed.Size = New System.Drawing.Size(33, 25)
-        Me.constants_Renamed.TabIndex = 44
-        Me.constants_Renamed.TabStop = False
-        Me.constants_Renamed.Text = "pi"
-        Me.ToolTip1.SetToolTip(Me.constants_Renamed, "Constants")
+        Me.constants.BackColor = System.Drawing.SystemColors.Control
+        Me.constants.Cursor = System.Windows.Forms.Cursors.Default
+        Me.constants.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.constants.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.constants.Location = New System.Drawing.Point(264, 216)
+        Me.constants.Name = "constants"
+        Me.constants.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.constants.Size = New System.Drawing.Size(33, 25)
+        Me.constants.TabIndex = 44
+        Me.constants.TabStop = False
+        Me.constants.Text = "pi"
+        Me.ToolTip1.SetToolTip(Me.constants, "Constants")
         '
         'X2function
         '
@@ -508,19 +508,19 @@ Partial Friend Class Calculator
         Me.Decimalplaces.TabStop = False
         Me.Decimalplaces.Text = " 6"
         '
-        'Exit_Renamed
+        'ExitButton
         '
-        Me.Exit_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.Exit_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Exit_Renamed.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Exit_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Exit_Renamed.Location = New System.Drawing.Point(368, 32)
-        Me.Exit_Renamed.Name = "Exit_Renamed"
-        Me.Exit_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Exit_Renamed.Size = New System.Drawing.Size(33, 25)
-        Me.Exit_Renamed.TabIndex = 33
-        Me.Exit_Renamed.TabStop = False
-        Me.Exit_Renamed.Text = "Exit"
+        Me.ExitButton.BackColor = System.Drawing.SystemColors.Control
+        Me.ExitButton.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ExitButton.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ExitButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExitButton.Location = New System.Drawing.Point(368, 32)
+        Me.ExitButton.Name = "ExitButton"
+        Me.ExitButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ExitButton.Size = New System.Drawing.Size(33, 25)
+        Me.ExitButton.TabIndex = 33
+        Me.ExitButton.TabStop = False
+        Me.ExitButton.Text = "Exit"
         '
         'Scrolltape
         '
@@ -686,19 +686,19 @@ Partial Friend Class Calculator
         Me.bttn0.TabStop = False
         Me.bttn0.Text = "0"
         '
-        'decimal_Renamed
+        'decimalpoint
         '
-        Me.decimal_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.decimal_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.decimal_Renamed.Font = New System.Drawing.Font("Arial", 13.5!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.decimal_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.decimal_Renamed.Location = New System.Drawing.Point(296, 160)
-        Me.decimal_Renamed.Name = "decimal_Renamed"
-        Me.decimal_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.decimal_Renamed.Size = New System.Drawing.Size(33, 25)
-        Me.decimal_Renamed.TabIndex = 13
-        Me.decimal_Renamed.TabStop = False
-        Me.decimal_Renamed.Text = "."
+        Me.decimalpoint.BackColor = System.Drawing.SystemColors.Control
+        Me.decimalpoint.Cursor = System.Windows.Forms.Cursors.Default
+        Me.decimalpoint.Font = New System.Drawing.Font("Arial", 13.5!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.decimalpoint.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.decimalpoint.Location = New System.Drawing.Point(296, 160)
+        Me.decimalpoint.Name = "decimalpoint"
+        Me.decimalpoint.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.decimalpoint.Size = New System.Drawing.Size(33, 25)
+        Me.decimalpoint.TabIndex = 13
+        Me.decimalpoint.TabStop = False
+        Me.decimalpoint.Text = "."
         '
         'equal
         '
@@ -1045,7 +1045,7 @@ Partial Friend Class Calculator
         Me.Controls.Add(Me.conversionreverse)
         Me.Controls.Add(Me.cnstntreverse)
         Me.Controls.Add(Me.ConversionAdv)
-        Me.Controls.Add(Me.Conversion_Renamed)
+        Me.Controls.Add(Me.Conversion)
         Me.Controls.Add(Me.memdown)
         Me.Controls.Add(Me.regression)
         Me.Controls.Add(Me.mean)
@@ -1057,7 +1057,7 @@ Partial Friend Class Calculator
         Me.Controls.Add(Me.trigonometry)
         Me.Controls.Add(Me.trigfunction)
         Me.Controls.Add(Me.percent)
-        Me.Controls.Add(Me.constants_Renamed)
+        Me.Controls.Add(Me.constants)
         Me.Controls.Add(Me.CP)
         Me.Controls.Add(Me.OP)
         Me.Controls.Add(Me.labelcmd)
@@ -1066,7 +1066,7 @@ Partial Friend Class Calculator
         Me.Controls.Add(Me.X2function)
         Me.Controls.Add(Me.squareroot)
         Me.Controls.Add(Me.inverse)
-        Me.Controls.Add(Me.Exit_Renamed)
+        Me.Controls.Add(Me.ExitButton)
         Me.Controls.Add(Me.backspace)
         Me.Controls.Add(Me.Scrolltape)
         Me.Controls.Add(Me.Savetape)
@@ -1081,7 +1081,7 @@ Partial Friend Class Calculator
         Me.Controls.Add(Me.ClearList)
         Me.Controls.Add(Me.plusminus)
         Me.Controls.Add(Me.bttn0)
-        Me.Controls.Add(Me.decimal_Renamed)
+        Me.Controls.Add(Me.decimalpoint)
         Me.Controls.Add(Me.equal)
         Me.Controls.Add(Me.bttn1)
         Me.Controls.Add(Me.bttn2)

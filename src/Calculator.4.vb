@@ -151,27 +151,27 @@ continuation2:
     Private Sub cnstntreverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cnstntreverse.Click
         fixdecimal_Click()
         ' This steps backwards through the ten-constant cycle, and "pi" wraps round to "rand".
-        Select Case constants_Renamed.Text
+        Select Case constants.Text
             Case "pi"
-                constants_Renamed.Text = "rand"
+                constants.Text = "rand"
             Case "e"
-                constants_Renamed.Text = "pi"
+                constants.Text = "pi"
             Case "c"
-                constants_Renamed.Text = "e"
+                constants.Text = "e"
             Case "mol"
-                constants_Renamed.Text = "c"
+                constants.Text = "c"
             Case "G"
-                constants_Renamed.Text = "mol"
+                constants.Text = "mol"
             Case "k"
-                constants_Renamed.Text = "G"
+                constants.Text = "G"
             Case "h"
-                constants_Renamed.Text = "k"
+                constants.Text = "k"
             Case "R"
-                constants_Renamed.Text = "h"
+                constants.Text = "h"
             Case "R2"
-                constants_Renamed.Text = "R"
+                constants.Text = "R"
             Case "rand"
-                constants_Renamed.Text = "R2"
+                constants.Text = "R2"
         End Select
     End Sub
 

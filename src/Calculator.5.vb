@@ -372,7 +372,7 @@ errortrap:
 	''' A constant replaces the display only when no digits have been typed. pii records which
 	''' constant was entered, and percent reads pii = 1 to tag the tape line "(pi)".
 	''' </summary>
-	Private Sub constants_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles constants_Renamed.Click
+	Private Sub constants_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles constants.Click
 		
 		Call fixdecimal_Click()
 		
@@ -382,7 +382,7 @@ errortrap:
 			If digitcount = 0 Then
 				Call inputsupport()
 				If eror <> 0 Then Exit Sub
-				Select Case Me.constants_Renamed.Text
+				Select Case Me.constants.Text
 					
 					'pai
 					Case "pi"
@@ -426,7 +426,7 @@ errortrap:
 			
 			' rand skips the digitcount check. Randomize reseeds on every press, and the value is
 			' rounded to the places in Decimalplaces.
-			If constants_Renamed.Text = "rand" Then
+			If constants.Text = "rand" Then
 				
 				Call Randomize()
 				Display.Text = CStr(System.Math.Round(Rnd(), CInt(Decimalplaces.Text)))
@@ -445,17 +445,17 @@ errortrap:
 	''' </summary>
 	Private Sub cnstadv_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cnstadv.Click
 		
-		Select Case constants_Renamed.Text
-			Case "pi": constants_Renamed.Text = "e"
-			Case "e": constants_Renamed.Text = "c"
-			Case "c": constants_Renamed.Text = "mol"
-			Case "mol": constants_Renamed.Text = "G"
-			Case "G": constants_Renamed.Text = "k"
-			Case "k": constants_Renamed.Text = "h"
-			Case "h": constants_Renamed.Text = "R"
-			Case "R": constants_Renamed.Text = "R2"
-			Case "R2": constants_Renamed.Text = "rand"
-			Case "rand": constants_Renamed.Text = "pi"
+		Select Case constants.Text
+			Case "pi": constants.Text = "e"
+			Case "e": constants.Text = "c"
+			Case "c": constants.Text = "mol"
+			Case "mol": constants.Text = "G"
+			Case "G": constants.Text = "k"
+			Case "k": constants.Text = "h"
+			Case "h": constants.Text = "R"
+			Case "R": constants.Text = "R2"
+			Case "R2": constants.Text = "rand"
+			Case "rand": constants.Text = "pi"
 		End Select
 		
 		
@@ -720,7 +720,7 @@ errortrap:
 		
 	End Sub
 	
-	Private Sub decimal_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles decimal_Renamed.Click
+	Private Sub decimalpoint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles decimalpoint.Click
 		
 		If eror = 0 Then
 			Call inputsupport()

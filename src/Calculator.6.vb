@@ -340,7 +340,7 @@ Partial Friend Class Calculator
 		End If
 		
 		' This restores a caption that was blanked to keep it off the tape line. store is shared
-		' with Conversion_Renamed_Click and is cleared every time.
+		' with Conversion_Click and is cleared every time.
 		If store <> "" Then trigfunction.Text = store
 		store = ""
 		
@@ -362,7 +362,7 @@ Partial Friend Class Calculator
 		
 	End Sub
 	
-	Private Sub Conversion_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Conversion_Renamed.Click
+	Private Sub Conversion_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Conversion.Click
 		Dim factorial As Double
 		
 		Call fixdecimal_Click()
@@ -400,7 +400,7 @@ Partial Friend Class Calculator
 		
 		runner = Display.Text
 		
-		Select Case Conversion_Renamed.Text
+		Select Case Conversion.Text
 			Case "log"
 				' Math.Log has no base-10 form here, so the base is changed by dividing natural
 				' logs.
@@ -481,22 +481,22 @@ Partial Friend Class Calculator
 		
 		' For °F>C the caption is blanked so the tape shows the input with "°F" and the result
 		' with "°C", e.g. " 212°F   (= 100°C)".
-		If Conversion_Renamed.Text = "°F>C" Then
+		If Conversion.Text = "°F>C" Then
 			runner2 = runner2 & "°C"
-			store = Conversion_Renamed.Text
-			Conversion_Renamed.Text = ""
+			store = Conversion.Text
+			Conversion.Text = ""
 		End If
 		
-		If Conversion_Renamed.Text = "°C>F" Then
+		If Conversion.Text = "°C>F" Then
 			runner2 = runner2 & "°F"
-			store = Conversion_Renamed.Text
-			Conversion_Renamed.Text = ""
+			store = Conversion.Text
+			Conversion.Text = ""
 		End If
 		
-		If Conversion_Renamed.Text = "dms" Then
+		If Conversion.Text = "dms" Then
 			runner2 = degrees & "°" & minutes & "'" & seconds & "''"
-			store = Conversion_Renamed.Text
-			Conversion_Renamed.Text = ""
+			store = Conversion.Text
+			Conversion.Text = ""
 			degree = "°"
 		End If
 		
@@ -508,19 +508,19 @@ Partial Friend Class Calculator
 			runner = ""
 			runner2 = ""
 			digitcount = 1
-			If store <> "" Then Conversion_Renamed.Text = store
+			If store <> "" Then Conversion.Text = store
 			store = ""
 			Call expbox()
 			Exit Sub
 		End If
 		
 		If konstanttrap = 0 Then
-			tapelist(rw) = operation & Conversion_Renamed.Text & " " & runner & degree & "   (= " & runner2 & ")"
+			tapelist(rw) = operation & Conversion.Text & " " & runner & degree & "   (= " & runner2 & ")"
 		Else
-			tapelist(rw) = "K" & operation & Conversion_Renamed.Text & " " & runner & degree & "   (= " & runner2 & ")"
+			tapelist(rw) = "K" & operation & Conversion.Text & " " & runner & degree & "   (= " & runner2 & ")"
 		End If
 		
-		If store <> "" Then Conversion_Renamed.Text = store
+		If store <> "" Then Conversion.Text = store
 		store = ""
 		
 		Call writeout()

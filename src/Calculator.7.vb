@@ -12,48 +12,48 @@ Partial Friend Class Calculator
 	Private Sub conversionreverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles conversionreverse.Click
 		'two 2s in a row calculator
 		Dim State As String
-		State = Conversion_Renamed.Text
+		State = Conversion.Text
 		Select Case State
 			Case "log"
-				Conversion_Renamed.Text = "dms" '("conversion") reversed
+				Conversion.Text = "dms" '("conversion") reversed
 			Case "ln"
-				Conversion_Renamed.Text = "log"
+				Conversion.Text = "log"
 			Case "10^"
-				Conversion_Renamed.Text = "ln"
+				Conversion.Text = "ln"
 			Case "e^"
-				Conversion_Renamed.Text = "10^"
+				Conversion.Text = "10^"
 			Case "n!"
-				Conversion_Renamed.Text = "e^"
+				Conversion.Text = "e^"
 			Case "°F>C"
-				Conversion_Renamed.Text = "n!"
+				Conversion.Text = "n!"
 			Case "°C>F"
-				Conversion_Renamed.Text = "°F>C"
+				Conversion.Text = "°F>C"
 			Case "'>m"
-				Conversion_Renamed.Text = "°C>F"
+				Conversion.Text = "°C>F"
 			Case "m>'"
-				Conversion_Renamed.Text = "'>m"
+				Conversion.Text = "'>m"
 			Case "l>q"
-				Conversion_Renamed.Text = "m>'"
+				Conversion.Text = "m>'"
 			Case "q>l"
-				Conversion_Renamed.Text = "l>q"
+				Conversion.Text = "l>q"
 			Case "k>p"
-				Conversion_Renamed.Text = "q>l"
+				Conversion.Text = "q>l"
 			Case "p>k"
-				Conversion_Renamed.Text = "k>p"
+				Conversion.Text = "k>p"
 			Case "°>r"
-				Conversion_Renamed.Text = "p>k"
+				Conversion.Text = "p>k"
 			Case "r>°"
-				Conversion_Renamed.Text = "°>r"
+				Conversion.Text = "°>r"
 			Case "c>J"
-				Conversion_Renamed.Text = "r>°"
+				Conversion.Text = "r>°"
 			Case "J>c"
-				Conversion_Renamed.Text = "c>J"
+				Conversion.Text = "c>J"
 			Case "a>P"
-				Conversion_Renamed.Text = "J>c"
+				Conversion.Text = "J>c"
 			Case "P>a"
-				Conversion_Renamed.Text = "a>P"
+				Conversion.Text = "a>P"
 			Case "dms"
-				Conversion_Renamed.Text = "P>a"
+				Conversion.Text = "P>a"
 		End Select
 	End Sub
 	Private Sub inputsupport()
@@ -84,48 +84,48 @@ Partial Friend Class Calculator
 	Private Sub ConversionAdv_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConversionAdv.Click
 		'two in a row calculator
 		Dim State As String
-		State = Conversion_Renamed.Text
+		State = Conversion.Text
 		Select Case State
 			Case "log"
-				Conversion_Renamed.Text = "ln"
+				Conversion.Text = "ln"
 			Case "ln"
-				Conversion_Renamed.Text = "10^"
+				Conversion.Text = "10^"
 			Case "10^"
-				Conversion_Renamed.Text = "e^"
+				Conversion.Text = "e^"
 			Case "e^"
-				Conversion_Renamed.Text = "n!"
+				Conversion.Text = "n!"
 			Case "n!"
-				Conversion_Renamed.Text = "°F>C"
+				Conversion.Text = "°F>C"
 			Case "°F>C"
-				Conversion_Renamed.Text = "°C>F"
+				Conversion.Text = "°C>F"
 			Case "°C>F"
-				Conversion_Renamed.Text = "'>m"
+				Conversion.Text = "'>m"
 			Case "'>m"
-				Conversion_Renamed.Text = "m>'"
+				Conversion.Text = "m>'"
 			Case "m>'"
-				Conversion_Renamed.Text = "l>q"
+				Conversion.Text = "l>q"
 			Case "l>q"
-				Conversion_Renamed.Text = "q>l"
+				Conversion.Text = "q>l"
 			Case "q>l"
-				Conversion_Renamed.Text = "k>p"
+				Conversion.Text = "k>p"
 			Case "k>p"
-				Conversion_Renamed.Text = "p>k"
+				Conversion.Text = "p>k"
 			Case "p>k"
-				Conversion_Renamed.Text = "°>r"
+				Conversion.Text = "°>r"
 			Case "°>r"
-				Conversion_Renamed.Text = "r>°"
+				Conversion.Text = "r>°"
 			Case "r>°"
-				Conversion_Renamed.Text = "c>J"
+				Conversion.Text = "c>J"
 			Case "c>J"
-				Conversion_Renamed.Text = "J>c"
+				Conversion.Text = "J>c"
 			Case "J>c"
-				Conversion_Renamed.Text = "a>P"
+				Conversion.Text = "a>P"
 			Case "a>P"
-				Conversion_Renamed.Text = "P>a"
+				Conversion.Text = "P>a"
 			Case "P>a"
-				Conversion_Renamed.Text = "dms"
+				Conversion.Text = "dms"
 			Case "dms"
-				Conversion_Renamed.Text = "log"
+				Conversion.Text = "log"
 		End Select
 	End Sub
 	Private Sub trigback_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles trigback.Click
@@ -297,7 +297,7 @@ Partial Friend Class Calculator
 				Display.Text = "."
 		End Select
 	End Sub
-	Private Sub Exit_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Exit_Renamed.Click
+	Private Sub ExitButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExitButton.Click
 		' This exit clears the list and ends without saving state, unlike Exit2_Click.
 		Call ClearList_Click(ClearList, New System.EventArgs())
 		End
@@ -359,8 +359,8 @@ Partial Friend Class Calculator
 		PrintLine(1, firstnumbersquared)
 		PrintLine(1, Display.Text)
 		PrintLine(1, trigfunction.Text)
-		PrintLine(1, Conversion_Renamed.Text)
-		PrintLine(1, constants_Renamed.Text)
+		PrintLine(1, Conversion.Text)
+		PrintLine(1, constants.Text)
 		PrintLine(1, decimalcount)
 		PrintLine(1, digitcount)
 		PrintLine(1, operationexecute)

@@ -60,8 +60,8 @@ Partial Friend Class Calculator
 		PrintLine(1, Display.Text)
 		PrintLine(1, trigfunction.Text)
 		
-		PrintLine(1, Conversion_Renamed.Text)
-		PrintLine(1, constants_Renamed.Text)
+		PrintLine(1, Conversion.Text)
+		PrintLine(1, constants.Text)
 		PrintLine(1, decimalcount)
 		
 		PrintLine(1, digitcount)
@@ -143,8 +143,8 @@ ebror:
 		Input(1, Display.Text)
 		Input(1, trigfunction.Text)
 		
-		Input(1, Conversion_Renamed.Text)
-		Input(1, constants_Renamed.Text)
+		Input(1, Conversion.Text)
+		Input(1, constants.Text)
 		Input(1, decimalcount)
 		Input(1, digitcount)
 		
@@ -194,14 +194,14 @@ loaderror:
 	End Sub
 	
 	Private Sub backspace_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles backspace.Click
-		Dim b_Renamed As String
+		Dim lastcharacter As String
 		
 		If eror = 0 Then
 			length = Len(Display.Text)
-			b_Renamed = VB.Right(Display.Text, 1)
+			lastcharacter = VB.Right(Display.Text, 1)
 			' The last character is checked before it is removed, so deleting "." or "E" clears
 			' decimalcount.
-			If b_Renamed = "." Or b_Renamed = "E" Then
+			If lastcharacter = "." Or lastcharacter = "E" Then
 				decimalcount = 0
 			End If
 			If length > 0 Then
@@ -332,17 +332,17 @@ ebror:
 	
 	Private Sub Scrolltape_Change(ByVal newScrollValue As Integer)
 		On Error GoTo ebror
-		Dim b_Renamed As Short
-		Dim a_Renamed As Short
-		Dim c_Renamed As Short
+		Dim halfdropped As Short
+		Dim newestoverlong As Short
+		Dim clamped As Short
 		Dim Value As Integer
 		Dim kitkat As Integer
 		
 		Value = Scrolltape.Value
 		togle = 0
-		b_Renamed = 0
-		a_Renamed = 0
-		c_Renamed = 0
+		halfdropped = 0
+		newestoverlong = 0
+		clamped = 0
 		' Redraw only when the tape is longer than the window. Value is 0 or negative. kitkat is
 		' the newest entry shown, counted back from rw - 1 by Value.
 		If rw + inck > 24 Then
@@ -351,16 +351,16 @@ ebror:
 			papertape.Items.Clear()
 			topp = rw - 1 - 23 + (Value)
 			kitkat = rw - 1 + Value
-			' c_Renamed records that the window was clamped to the top of the tape.
+			' clamped records that the window was clamped to the top of the tape.
 			If topp < 0 Then
 				topp = 0
-				c_Renamed = 1
+				clamped = 1
 			End If
 			For i = kitkat To topp Step -1
 				wiidth = Len(tapelist(i))
 				If wiidth > cover Then
 					If i = kitkat Then
-						a_Renamed = 1
+						newestoverlong = 1
 					End If
 					inck = inck + 1
 					If kitkat + inck > 23 Then
@@ -369,7 +369,7 @@ ebror:
 				End If
 				If i <= topp Then
 					If i < topp Then
-						b_Renamed = 1
+						halfdropped = 1
 						topp = topp - 1
 					End If
 					Exit For
@@ -377,13 +377,13 @@ ebror:
 			Next 
 78:
 			Scrolltape.Minimum = -(rw + overlongs - (overlongs - inck) - 24)
-			If topp = 0 And c_Renamed = 1 Then
+			If topp = 0 And clamped = 1 Then
 				togle = 1
 			End If
 			For i = topp To kitkat
 				wiidth = Len(tapelist(i))
 				If wiidth > cover Then
-					If i = topp And b_Renamed = 1 Then
+					If i = topp And halfdropped = 1 Then
 					Else
 						papertape.Items.Add(VB.Left(tapelist(i), cover))
 					End If
@@ -481,7 +481,7 @@ ebror:
 		' closepare = 1 is set before plus_Click.
 		closepare = 1
 		Call plus_Click(plus, New System.EventArgs())
-		rate_Renamed = firstnumber
+		rate = firstnumber
 		' Setting operation to "i" makes later + and ^ presses exit at once.
 		operation = "i"
 		If preprint = 0 Then
@@ -493,9 +493,9 @@ ebror:
 					memred = "       (pi)"
 				End If
 				If runningtotal = 0 Then
-					tapelist(rw) = Str(rate_Renamed) & "% interest rate" & memred
+					tapelist(rw) = Str(rate) & "% interest rate" & memred
 				Else
-					tapelist(rw) = Str(rate_Renamed) & "% interest rate" & memred
+					tapelist(rw) = Str(rate) & "% interest rate" & memred
 				End If
 				pii = 0
 				memread = 0

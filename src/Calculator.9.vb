@@ -58,10 +58,10 @@ Partial Class Calculator
 					End If
 					If digitcount <> 0 Then
 						'CONVERT TO PRINCIPLE:
-						If rate_Renamed <> 0 Then
+						If rate <> 0 Then
 							' Interest only: principle * (1 + rate/100)^periods - principle. For
 							' 100 at 5% over 2 periods this gives 10.25.
-							runner2 = Str(-principle + principle * ((1 + rate_Renamed / 100) ^ secondnumberc))
+							runner2 = Str(-principle + principle * ((1 + rate / 100) ^ secondnumberc))
 							processnumber((runner2))
 							memred = " pds. (= $" & stump & ")"
 						End If
@@ -177,7 +177,7 @@ Partial Class Calculator
 									DT = firstnumber ^ secondnumber
 								End If
 								If operation = "i" Then
-									DT = principle * ((1 + (rate_Renamed / 100)) ^ secondnumber)
+									DT = principle * ((1 + (rate / 100)) ^ secondnumber)
 								End If
 								If operation = ")" Then
 									DT = firstnumber
@@ -212,7 +212,7 @@ Partial Class Calculator
 									answerc = firstnumber ^ secondnumber
 								End If
 								If operation = "i" Then
-									answerc = (principle * ((1 + (rate_Renamed / 100)) ^ secondnumber))
+									answerc = (principle * ((1 + (rate / 100)) ^ secondnumber))
 								End If
 								If operation = "/" Then
 									If secondnumberc <> 0 Then
@@ -237,7 +237,7 @@ Partial Class Calculator
 						' And binds tighter than Or. With no interest rate, values above a million
 						' (below 1e15) and non-zero magnitudes under 0.01 go to formator. Everything
 						' else, an interest balance included, is rounded to Decimalplaces.
-						If rate_Renamed = 0 And (DT > 1000000 And DT < 1e+15 Or Math.Abs(DT) > 0 And Math.Abs(DT) < 0.01) Then
+						If rate = 0 And (DT > 1000000 And DT < 1e+15 Or Math.Abs(DT) > 0 And Math.Abs(DT) < 0.01) Then
 							formator()
 						Else
 							savver = Str(System.Math.Round(DT, CInt(Decimalplaces.Text)))
@@ -246,7 +246,7 @@ Partial Class Calculator
 						savver = Str(System.Math.Round(answerc, CInt(Decimalplaces.Text)))
 					End If
 					Display.Text = Str(DT)
-					If rate_Renamed <> 0 Then
+					If rate <> 0 Then
 						Display.Text = CStr(CDbl(savver))
 					End If
 					' closepar is set by CP_Click. The bracket's result then stays on the display
@@ -260,7 +260,7 @@ Partial Class Calculator
 						Else
 							memred = ""
 						End If
-						If rate_Renamed <> 0 Then
+						If rate <> 0 Then
 							front = "=   $ "
 							memred = "   balance."
 						Else
@@ -307,7 +307,7 @@ Partial Class Calculator
 							runtotal = 0
 							operation = ""
 							digitcount = 0
-							rate_Renamed = 0
+							rate = 0
 							precent = 0
 							openforinterest = 0
 						End If

@@ -10,7 +10,7 @@ Partial Friend Class Calculator
     Public WithEvents OP As System.Windows.Forms.Button
     Friend WithEvents ebox As System.Windows.Forms.TextBox
     Public WithEvents CP As System.Windows.Forms.Button
-    Public WithEvents constants_Renamed As System.Windows.Forms.Button
+    Public WithEvents constants As System.Windows.Forms.Button
     Public WithEvents percent As System.Windows.Forms.Button
     Public WithEvents trigfunction As System.Windows.Forms.Button
     Public WithEvents multipleregression As System.Windows.Forms.Button
@@ -25,7 +25,7 @@ Partial Friend Class Calculator
     Public WithEvents konstant As System.Windows.Forms.Button
     Public WithEvents regression As System.Windows.Forms.Button
     Public WithEvents Interest As System.Windows.Forms.Button
-    Public WithEvents Conversion_Renamed As System.Windows.Forms.Button
+    Public WithEvents Conversion As System.Windows.Forms.Button
     Public WithEvents selectMem As System.Windows.Forms.Button
     Public WithEvents memdown As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
@@ -278,7 +278,7 @@ Partial Friend Class Calculator
     Dim precent As Short
     Dim principle As Decimal
     Dim principal As Decimal
-    Dim rate_Renamed As Decimal
+    Dim rate As Decimal
     Dim intervals As Decimal
     Dim degree As String
     Dim ff As Short

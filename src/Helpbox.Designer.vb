@@ -15,7 +15,7 @@ Partial Friend Class Helpbox
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-	Public WithEvents exit_Renamed As System.Windows.Forms.Button
+	Public WithEvents CloseButton As System.Windows.Forms.Button
 	Public WithEvents Robbins2 As System.Windows.Forms.Label
 	Public WithEvents Robbins As System.Windows.Forms.Label
 	Public WithEvents Volk2 As System.Windows.Forms.Label
@@ -33,7 +33,7 @@ Partial Friend Class Helpbox
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Helpbox))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.exit_Renamed = New System.Windows.Forms.Button()
+        Me.CloseButton = New System.Windows.Forms.Button()
         Me.Robbins2 = New System.Windows.Forms.Label()
         Me.Robbins = New System.Windows.Forms.Label()
         Me.Volk2 = New System.Windows.Forms.Label()
@@ -46,18 +46,18 @@ Partial Friend Class Helpbox
         Me.Image1 = New System.Windows.Forms.PictureBox()
         Me.SuspendLayout()
         '
-        'exit_Renamed
+        'CloseButton
         '
-        Me.exit_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.exit_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.exit_Renamed.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.exit_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.exit_Renamed.Location = New System.Drawing.Point(232, 528)
-        Me.exit_Renamed.Name = "exit_Renamed"
-        Me.exit_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.exit_Renamed.Size = New System.Drawing.Size(49, 25)
-        Me.exit_Renamed.TabIndex = 0
-        Me.exit_Renamed.Text = "Close"
+        Me.CloseButton.BackColor = System.Drawing.SystemColors.Control
+        Me.CloseButton.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CloseButton.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CloseButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CloseButton.Location = New System.Drawing.Point(232, 528)
+        Me.CloseButton.Name = "CloseButton"
+        Me.CloseButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CloseButton.Size = New System.Drawing.Size(49, 25)
+        Me.CloseButton.TabIndex = 0
+        Me.CloseButton.Text = "Close"
         '
         'Robbins2
         '
@@ -191,7 +191,7 @@ Partial Friend Class Helpbox
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.ClientSize = New System.Drawing.Size(531, 560)
-        Me.Controls.Add(Me.exit_Renamed)
+        Me.Controls.Add(Me.CloseButton)
         Me.Controls.Add(Me.Robbins2)
         Me.Controls.Add(Me.Robbins)
         Me.Controls.Add(Me.Volk2)

@@ -40,7 +40,7 @@ Partial Friend Class Helpbox
 	
 	Private helpboxObject As Object = New Object
 	
-	Private Sub exit_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles exit_Renamed.Click
+	Private Sub CloseButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CloseButton.Click
 		Me.Close()
 	End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class DialogTests
 		Dim review As String = ""
 		Using OnDialog(Of Helpbox)(Sub(dialog)
 			review = dialog.Robbins.Text
-			dialog.exit_Renamed.PerformClick()
+			dialog.CloseButton.PerformClick()
 		End Sub)
 			Calc.Advert.PerformClick()
 		End Using

@@ -42,31 +42,31 @@ Public Class FunctionTests
 
 	<Fact>
 	Public Sub ConversionsAreChosenUnderTheLogKey()
-		Apply(0, Calc.ConversionAdv, "100", Calc.Conversion_Renamed)
+		Apply(0, Calc.ConversionAdv, "100", Calc.Conversion)
 		Assert.Equal("log 100   (= 2)", Tape.Last())
 		For Each item In {Tuple.Create(4, "5", "n! 5   (= 120)"), Tuple.Create(1, "212", " 212°F   (= 100°C)"), Tuple.Create(14, "12.5125", " 12.5125°   (= 12°30'45'')")}
-			Apply(item.Item1, Calc.ConversionAdv, item.Item2, Calc.Conversion_Renamed)
+			Apply(item.Item1, Calc.ConversionAdv, item.Item2, Calc.Conversion)
 			Assert.Equal(item.Item3, Tape.Last())
 		Next
 		Calc.conversionreverse.PerformClick()
-		Assert.Equal("P>a", Calc.Conversion_Renamed.Text)
+		Assert.Equal("P>a", Calc.Conversion.Text)
 		Calc.regression.PerformClick()
-		Apply(7, Calc.ConversionAdv, "212", Calc.Conversion_Renamed)
-		Assert.Equal("°F>C", Calc.Conversion_Renamed.Text)
+		Apply(7, Calc.ConversionAdv, "212", Calc.Conversion)
+		Assert.Equal("°F>C", Calc.Conversion.Text)
 	End Sub
 
 	<Fact>
 	Public Sub ConstantsAreChosenUnderThePiKey()
-		Apply(0, Calc.cnstadv, "", Calc.constants_Renamed)
+		Apply(0, Calc.cnstadv, "", Calc.constants)
 		Assert.Equal("3.1415926536", Shown)
 		Calc.clear.PerformClick()
-		Apply(1, Calc.cnstadv, "", Calc.constants_Renamed)
+		Apply(1, Calc.cnstadv, "", Calc.constants)
 		Assert.Equal("2.718281828459045", Shown)
-		Apply(2, Calc.cnstntreverse, "", Calc.constants_Renamed)
-		Assert.Equal("rand", Calc.constants_Renamed.Text)
+		Apply(2, Calc.cnstntreverse, "", Calc.constants)
+		Assert.Equal("rand", Calc.constants.Text)
 		Assert.InRange(CDbl(Shown), 0.0, 1.0)
 		Calc.clear.PerformClick()
-		Apply(3, Calc.cnstadv, "", Calc.constants_Renamed)
+		Apply(3, Calc.cnstadv, "", Calc.constants)
 		Keys("*2=")
 		Assert.Equal("5.99584916E8", Shown)
 	End Sub

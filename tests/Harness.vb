@@ -51,7 +51,7 @@ Public MustInherit Class CalculatorTest
 			Dim button As Button
 			Select Case key
 				Case "0"c To "9"c : button = CallByName(Calc, "bttn" & key, CallType.Get)
-				Case "."c : button = Calc.decimal_Renamed
+				Case "."c : button = Calc.decimalpoint
 				Case "+"c : button = Calc.plus
 				Case "-"c : button = Calc.minus
 				Case "*"c : button = Calc.times
