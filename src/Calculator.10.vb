@@ -46,7 +46,6 @@ Partial Friend Class Calculator
 		End If
 	End Sub
 	Public Sub formator() 'A's called 'callanswer'
-		Dim nonrounded As String 'realised would need a callanswerdefine because of things such as 340% 800c
 		fixdecimal_Click()
 		Dim callanswerdpchar As String
 		' Str puts a leading space before a non-negative number, hence " 2" rather than "2". A
@@ -146,8 +145,7 @@ Partial Friend Class Calculator
 		Exit Sub
 errortrap: 
 		Display.Text = "Error"
-		' The string "false" converts to Boolean False.
-		ebox.Visible = "false"
+		ebox.Visible = False
 		eror = 1
 	End Sub
 	Private Sub expbox()
@@ -163,7 +161,7 @@ errortrap:
 		findlett()
 		callanswer = findletter
 		If callanswer = 1 Then
-			ebox.Visible = "true"
+			ebox.Visible = True
 		End If
 		callanswer2 = 0
 		letter = "E"
@@ -179,8 +177,6 @@ errortrap:
 		wiidth = Len(displaytext)
 		Dim answer As Integer
 		Dim answer2 As Integer
-		Dim rubbishstring As String
-		rubbishstring = 0
 		striing = displaytext
 		letter = "E"
 		findlett()
@@ -271,8 +267,6 @@ errortrap:
 		Lastnumber = 0
 		Dim checkpoint As Integer
 		checkpoint = 0
-		Dim second As Integer
-		second = 0
 		Dim pnt As String
 		Dim passitover As Double
 		For i = 1 To lenof
@@ -371,8 +365,6 @@ errortrap:
 			Lastnumber = 0
 			Dim checkpoint As Integer
 			checkpoint = 0
-			Dim second As Integer
-			second = 0
 			For i = 1 To lenof
 				If Lastnumber = 0 Then
 					If IsNumeric(Mid(memory(memset), i, 1)) = True Then
@@ -442,7 +434,7 @@ errortrap:
 		Exit Sub
 errortrap: 
 		Display.Text = "Error"
-		ebox.Visible = "false"
+		ebox.Visible = False
 		eror = 1
 	End Sub
 	Private Sub processnumber(ByVal number)

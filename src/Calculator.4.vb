@@ -5,15 +5,6 @@ Imports Microsoft.VisualBasic.Compatibility
 Imports Microsoft.VisualBasic.FileIO
 Partial Friend Class Calculator
 	Inherits System.Windows.Forms.Form
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
-    'VB6 requires this variable to be Public
 
     Public Shared Property DefInstance() As Calculator
         Get
@@ -49,8 +40,7 @@ Partial Friend Class Calculator
         On Error GoTo setup
         If Math.Abs(CDbl(Display.Text)) <= 1.0E-100 Then
             Display.Text = "Error"
-            ' Under Option Strict Off the string converts to False.
-            ebox.Visible = "false"
+            ebox.Visible = False
             eror = 1
         End If
         On Error GoTo 0
@@ -75,7 +65,7 @@ Partial Friend Class Calculator
             processnumber(Str(X1))
             ' stump holds the text from the latest processnumber call, so the X1 text is saved
             ' before the X2 call replaces it.
-            runner2 = Mid(stump, 1, Len(stump))
+            runner2 = stump
             processnumber(Display.Text)
             tapelist(rw) = "X1=" & runner2 & ", X2=" & stump
             writeout()
@@ -108,7 +98,7 @@ Partial Friend Class Calculator
         Exit Sub
 setup:
         Display.Text = "Error"
-        ebox.Visible = "false"
+        ebox.Visible = False
         eror = 1
     End Sub
     Private Sub regression2()
@@ -270,7 +260,6 @@ nofile:
         If n > 1000 Then Exit Sub
         If Not Display.Text = "" Then
             If Display.Text = "input X1" Or Display.Text = "input X2" Or Display.Text = "input Y" Then GoTo con3
-11:
             response = 0
             response = qualify(Display.Text)
             If response = 0 Then
@@ -320,7 +309,7 @@ nofile:
                     nn = n2 * 3
                     replay2 = 0
                 End If
-                GoTo continuation3
+                GoTo con3
             End If
             ' Three clicks per point. For nn = 0, 1, 2 this gives n = 1, and nn = 3 gives n = 2.
             n = 1 + Int(nn / 3)
@@ -450,8 +439,6 @@ nofile:
         End If
         operation = "Mreg"
 
-continuation3:
-
 con3:
     End Sub
     Private Sub regression_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles regression.Click
@@ -459,7 +446,6 @@ con3:
         If n > 1000 Then Exit Sub
         If Not Display.Text = "" Then
             If Display.Text = "input X" Or Display.Text = "input Y" Then GoTo conti2
-11:
             response = 0
             response = qualify(Display.Text)
             If response = 0 Then

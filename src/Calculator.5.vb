@@ -100,7 +100,6 @@ Partial Friend Class Calculator
 			
 			On Error GoTo errortrap
 			
-			Dim avb As String
 			Dim memdf As String
 			
 			' A slot counts as numeric only when it is non-empty and passes IsNumeric.
@@ -111,7 +110,7 @@ Partial Friend Class Calculator
 			End If
 			
 			response = 0
-			response = qualify((Display.Text))
+			response = qualify(Display.Text)
 			
 			' When qualify returns 0, the display is joined onto the slot as text. A numeric slot
 			' "12" with display "kg" becomes "12 kg". A text slot "total" with display "x" becomes
@@ -139,17 +138,13 @@ Partial Friend Class Calculator
 					End If
 					' Str puts a leading space before a non-negative result. processnumber leaves
 					' its result in stump, which becomes the new slot value.
-					avb = Str(CDbl(memory(memset)) + CDbl(Display.Text))
-					Call processnumber((avb))
+					Call processnumber(Str(CDbl(memory(memset)) + CDbl(Display.Text)))
 					memory(memset) = stump
 				Else
-					Dim disnummemtng As String
-					disnummemtng = "add"
-					Call disnummemstng((disnummemtng))
+					Call disnummemstng("add")
 				End If
 				
 			End If
-22: 
 			Mem.Items.Clear()
 			Mem.Items.Add(" " & memory(memset))
 			digitcount = 0
@@ -161,8 +156,7 @@ Partial Friend Class Calculator
 ' that is gated on it until clear_Click runs zero().
 errortrap: 
 			Display.Text = "Error"
-			' Under Option Strict Off the string "false" converts to the Boolean False.
-			ebox.Visible = "false"
+			ebox.Visible = False
 			eror = 1
 			
 		End If
@@ -172,7 +166,6 @@ errortrap:
 	Private Sub submemory_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles submemory.Click
 		
 		If eror = 0 Then
-			Dim gub As String
 			Dim memdf As String
 			Dim MemoryRowLen As Integer
 			Dim DisplayRowLen As Integer
@@ -190,7 +183,7 @@ errortrap:
 			On Error GoTo errortrap
 			
 			response = 0
-			response = qualify((Display.Text))
+			response = qualify(Display.Text)
 			
 			If response = 0 Then
 				If memdf = "no" Then
@@ -224,14 +217,11 @@ errortrap:
 						
 						Exit Sub
 					End If
-					gub = Str(CDbl(memory(memset)) - CDbl(Display.Text))
-					Call processnumber((gub))
+					Call processnumber(Str(CDbl(memory(memset)) - CDbl(Display.Text)))
 					
 					memory(memset) = stump
 				Else
-					Dim disnummemtng As String
-					disnummemtng = "sub"
-					Call disnummemstng((disnummemtng))
+					Call disnummemstng("sub")
 				End If
 				
 			End If
@@ -313,7 +303,7 @@ errortrap:
 			opec = 0
 			runningtotal = 0
 			runtotal = 0
-			ebox.Visible = "false"
+			ebox.Visible = False
 		End If
 		
 	End Sub
@@ -478,7 +468,7 @@ errortrap:
 				Else
 					
 					response = 0
-					response = qualify((Display.Text))
+					response = qualify(Display.Text)
 					
 					If response = 0 Then
 						Display.Text = "Re-enter."
@@ -774,7 +764,7 @@ errortrap:
 		multipleregression.Text = "Mreg"
 		memread = 0
 		
-		ebox.Visible = "false"
+		ebox.Visible = False
 		
 		If konstanttrap = 1 Then
 			
@@ -849,7 +839,7 @@ errortrap:
 		End If
 		
 		response = 0
-		response = qualify((Display.Text))
+		response = qualify(Display.Text)
 		
 		If response = 0 Then
 			Display.Text = "Re-enter."
@@ -885,7 +875,7 @@ errortrap:
 				If CDbl(Display.Text) < 0 Then
 					
 					Display.Text = "Error"
-					ebox.Visible = "false"
+					ebox.Visible = False
 					eror = 1
 					
 				Else
@@ -895,7 +885,7 @@ errortrap:
 					' rgon is set.
 					runner = Display.Text
 					Display.Text = CStr(System.Math.Sqrt(CDbl(Display.Text)))
-					Call processnumber(CStr(Display.Text))
+					Call processnumber(Display.Text)
 					
 					runner2 = stump
 					If rgon = 0 Then
@@ -940,7 +930,7 @@ errortrap:
 		End If
 		
 		response = 0
-		response = qualify((Display.Text))
+		response = qualify(Display.Text)
 		
 		If response = 0 Then
 			Display.Text = "Re-enter."
@@ -973,7 +963,7 @@ errortrap:
 				If CDbl(Display.Text) = 0 Then
 					
 					Display.Text = "Error"
-					ebox.Visible = "false"
+					ebox.Visible = False
 					eror = 1
 					
 				Else
@@ -983,7 +973,7 @@ errortrap:
 					' non-negative values, unlike CStr.
 					Display.Text = Str(1 / CDbl(Display.Text))
 					
-					Call processnumber((Display.Text))
+					Call processnumber(Display.Text)
 					
 					runner2 = stump
 					If rgon = 0 Then

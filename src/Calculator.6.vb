@@ -302,10 +302,10 @@ Partial Friend Class Calculator
 		' degback = 1 marks a result in degrees. It is cleared here so the next call starts in the
 		' plain-number path.
 		If degback = 0 Then
-			Call processnumber((Display.Text))
+			Call processnumber(Display.Text)
 			runner2 = stump
 		Else
-			Call dpforrunner((Display.Text))
+			Call dpforrunner(Display.Text)
 			DT = CDbl(runnervalue)
 			
 			' Only positive values above 100000, or nonzero magnitudes below 0.001, go through
@@ -476,7 +476,7 @@ Partial Friend Class Calculator
 				Display.Text = CDbl(Display.Text) / 101325
 		End Select
 		
-		Call processnumber((Display.Text))
+		Call processnumber(Display.Text)
 		runner2 = stump
 		
 		' For °F>C the caption is blanked so the tape shows the input with "°F" and the result

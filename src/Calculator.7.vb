@@ -4,16 +4,9 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class Calculator
 	Inherits System.Windows.Forms.Form
 
-#Region "Windows Form Designer generated code "
-	'2 by 2 mtrx declarations
-	'multiple regression declarations
-	'for standard deviations
-#End Region
 	Private Sub conversionreverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles conversionreverse.Click
 		'two 2s in a row calculator
-		Dim State As String
-		State = Conversion.Text
-		Select Case State
+		Select Case Conversion.Text
 			Case "log"
 				Conversion.Text = "dms" '("conversion") reversed
 			Case "ln"
@@ -78,14 +71,11 @@ Partial Friend Class Calculator
 		digitcount = digitcount + 1
 		follower = 0
 		preprint = 0
-		' With Option Strict Off, the string "false" converts to the Boolean False.
-		ebox.Visible = "false"
+		ebox.Visible = False
 	End Sub
 	Private Sub ConversionAdv_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConversionAdv.Click
 		'two in a row calculator
-		Dim State As String
-		State = Conversion.Text
-		Select Case State
+		Select Case Conversion.Text
 			Case "log"
 				Conversion.Text = "ln"
 			Case "ln"
@@ -131,9 +121,7 @@ Partial Friend Class Calculator
 	Private Sub trigback_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles trigback.Click
 		' This is the reverse of trigonometry_Click over the same 15 labels. Both lists must be
 		' changed together.
-		Dim state As String
-		state = trigfunction.Text
-		Select Case state
+		Select Case trigfunction.Text
 			Case "cos"
 				trigfunction.Text = "cot"
 			Case "sin"
@@ -167,9 +155,7 @@ Partial Friend Class Calculator
 		End Select
 	End Sub
 	Private Sub trigonometry_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles trigonometry.Click
-		Dim state As String
-		state = trigfunction.Text
-		Select Case state
+		Select Case trigfunction.Text
 			Case "cos"
 				trigfunction.Text = "sin"
 			Case "sin"
@@ -237,7 +223,7 @@ Partial Friend Class Calculator
 		' is shown as "6.25".
 		runner = Display.Text
 		Display.Text = CStr(CDbl(Display.Text) ^ 2)
-		Call processnumber((Display.Text))
+		Call processnumber(Display.Text)
 		runner2 = stump
 		' Tape lines are written, and rw advanced, only when rgon is 0.
 		If rgon = 0 Then
@@ -261,22 +247,18 @@ Partial Friend Class Calculator
 		Call expbox()
 	End Sub
 	Private Sub plusminus_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles plusminus.Click
-		Dim State As String
-		Dim TempNum As String
 		If eror <> 0 Then Exit Sub
 		' A result from Str has a leading space, which is dropped so the result is negated too.
-		TempNum = Trim(Display.Text)
-		Display.Text = TempNum
+		Display.Text = Trim(Display.Text)
 		wiidth = Len(Display.Text)
 		' A leading "." gets a "0" so it compares as a number. For example ".5" becomes "0.5" and
 		' goes to the Is > "0" branch, giving "-0.5". Without it, ".5" would lose its first
 		' character and become "5".
 		If VB.Left(Display.Text, 1) = "." Then Display.Text = "0" + Display.Text
-		State = Display.Text
 		' The cases are tried in order and compare text, not numbers. "-" sorts below "0", so any
 		' entry starting with a minus goes to the Is < "0" branch and has its first character
 		' removed.
-		Select Case State
+		Select Case Display.Text
 			Case "0"
 				If VB.Left(Display.Text, 1) = "-" Then
 					Display.Text = VB.Right(Display.Text, wiidth - 1)

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.visualBasic
+Imports VB = Microsoft.VisualBasic
 Imports Microsoft.VisualBasic.Compatibility
 Partial Friend Class Calculator
 	Inherits System.Windows.Forms.Form
@@ -325,8 +325,7 @@ loaderror:
 		Exit Sub
 ebror: 
 		Display.Text = "Error"
-		' Option Strict Off turns the string "false" into a Boolean here.
-		ebox.Visible = "false"
+		ebox.Visible = False
 		eror = 1
 	End Sub
 	
@@ -375,7 +374,6 @@ ebror:
 					Exit For
 				End If
 			Next 
-78:
 			Scrolltape.Minimum = -(rw + overlongs - (overlongs - inck) - 24)
 			If topp = 0 And clamped = 1 Then
 				togle = 1

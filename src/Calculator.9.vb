@@ -62,7 +62,7 @@ Partial Class Calculator
 							' Interest only: principle * (1 + rate/100)^periods - principle. For
 							' 100 at 5% over 2 periods this gives 10.25.
 							runner2 = Str(-principle + principle * ((1 + rate / 100) ^ secondnumberc))
-							processnumber((runner2))
+							processnumber(runner2)
 							memred = " pds. (= $" & stump & ")"
 						End If
 						processnumber(Str(secondnumber))
@@ -190,7 +190,7 @@ Partial Class Calculator
 										DT = firstnumber / secondnumber
 									Else
 										Display.Text = "Error"
-										ebox.Visible = "false"
+										ebox.Visible = False
 										eror = 1
 										Exit Sub
 									End If
@@ -219,7 +219,7 @@ Partial Class Calculator
 										answerc = firstnumberc / secondnumberc
 									Else
 										Display.Text = "Error"
-										ebox.Visible = "false"
+										ebox.Visible = False
 										eror = 1
 										Exit Sub
 									End If
@@ -420,7 +420,7 @@ Partial Class Calculator
 		' Math.Round accepts at most 15 digits, so the setting is capped there.
 		Decimalplaces.Text = CStr(CDbl(Decimalplaces.Text))
 		If CDbl(Decimalplaces.Text) > 15 Then
-			Decimalplaces.Text = CStr(15)
+			Decimalplaces.Text = "15"
 		End If
 	End Sub
 
@@ -498,7 +498,7 @@ Partial Class Calculator
 			If runningtotal = 0 Then
 				If getmean = 1 And opp = 1 Then
 					runner2 = Str(CDbl(Display.Text) / meancount)
-					processnumber((runner2))
+					processnumber(runner2)
 					memred = "   (µ = " & stump & ")"
 				End If
 				tapelist(rw) = "   " & Display.Text & memred
@@ -560,7 +560,7 @@ Partial Class Calculator
 				If Display.Text = 0 Then
 					eror = 1
 					Display.Text = "Error"
-					ebox.Visible = "false"
+					ebox.Visible = False
 					Exit Sub
 				End If
 				firstnumber = firstnumber / Display.Text
@@ -579,7 +579,7 @@ Partial Class Calculator
 					If Display.Text = 0 Then
 						eror = 1
 						Display.Text = "Error"
-						ebox.Visible = "false"
+						ebox.Visible = False
 						Exit Sub
 					End If
 					firstnumberc = firstnumberc / Display.Text
@@ -620,7 +620,7 @@ Partial Class Calculator
 		Exit Sub
 errout1:
 		Display.Text = "Error"
-		ebox.Visible = "false"
+		ebox.Visible = False
 		eror = 1
 		Exit Sub
 	End Sub
@@ -700,7 +700,7 @@ errout1:
 		digitcount = 1
 	End Sub
 	Private Sub Scrolltape_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles Scrolltape.Scroll
-		Call Scrolltape_Change((eventArgs.NewValue))
+		Call Scrolltape_Change(eventArgs.NewValue)
 	End Sub
 	Private Function qualify(ByVal entry As Object) As Object
 		' This tests Display.Text, not the argument.
