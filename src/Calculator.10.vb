@@ -11,13 +11,13 @@ Partial Friend Class Calculator
 		Dim rightside As String
 		Dim position As Short
 		Dim pointpos As Short
-		Dim tottallength As Short
+		Dim totallength As Short
 		position = 0
 		pointpos = 0
 		leftside = ""
 		rightside = ""
 		callanswer = 0
-		striing = displaytext
+		searchtext = displaytext
 		letter = "E"
 		findlett()
 		callanswer = findletter
@@ -25,12 +25,12 @@ Partial Friend Class Calculator
 			runnervalue = System.Math.Round(CDbl(displaytext), CInt(Decimalplaces.Text))
 			Exit Sub
 		End If
-		tottallength = Len(displaytext)
+		totallength = Len(displaytext)
 		position = 0
 		letter = "E"
 		findpos()
 		position = findposition
-		rightside = Microsoft.VisualBasic.Right(displaytext, tottallength - position + 1)
+		rightside = Microsoft.VisualBasic.Right(displaytext, totallength - position + 1)
 		pointpos = 0
 		letter = "."
 		findpos()
@@ -46,7 +46,7 @@ Partial Friend Class Calculator
 		End If
 	End Sub
 	Public Sub formator() 'A's called 'callanswer'
-		fixdecimal_Click()
+		fixdecimalplaces()
 		Dim callanswerdpchar As String
 		' Str puts a leading space before a non-negative number, hence " 2" rather than "2". A
 		' count outside 0 to 15, or one with a fraction, matches no branch, and savver keeps its
@@ -94,7 +94,7 @@ Partial Friend Class Calculator
 	Public Sub remzero() 'returns runnervalue
 		Dim position As Short
 		Dim rightside As Integer
-		Dim tottallength As Short
+		Dim totallength As Short
 		Dim pointpos As Short
 		Dim leftside As String
 		Dim rightside2 As String
@@ -103,7 +103,7 @@ Partial Friend Class Calculator
 		pointpos = 0
 		position = 0
 		callanswer = 0
-		striing = Display.Text
+		searchtext = Display.Text
 		letter = "E"
 		findlett()
 		callanswer = findletter
@@ -111,13 +111,13 @@ Partial Friend Class Calculator
 			runnervalue = System.Math.Round(CDbl(Display.Text), CInt(Decimalplaces.Text))
 			Exit Sub
 		Else
-			tottallength = Len(Display.Text)
+			totallength = Len(Display.Text)
 			position = 0
 			letter = "E"
 			findpos()
 			position = findposition
-			rightside = Val(Microsoft.VisualBasic.Right(Display.Text, tottallength - position - 1))
-			rightside2 = Microsoft.VisualBasic.Right(Display.Text, tottallength - position + 1)
+			rightside = Val(Microsoft.VisualBasic.Right(Display.Text, totallength - position - 1))
+			rightside2 = Microsoft.VisualBasic.Right(Display.Text, totallength - position + 1)
 			pointpos = 0
 			letter = "."
 			findpos()
@@ -154,7 +154,7 @@ errortrap:
 		End If
 		ebox.Visible = False
 		scientificnotation(Display.Text)
-		striing = Display.Text
+		searchtext = Display.Text
 		Dim length As Integer
 		length = Len(Display.Text)
 		letter = "E"
@@ -173,11 +173,11 @@ errortrap:
 	Private Sub scientificnotation(ByVal displaytext)
 		' Only magnitudes above 999999 are converted, and text already holding an E is left alone.
 		If System.Math.Abs(CDbl(displaytext)) <= 999999 Then Exit Sub
-		' pointassign cuts Display.Text by wiidth, so it must hold the current length.
-		wiidth = Len(displaytext)
+		' pointassign cuts Display.Text by textlength, so it must hold the current length.
+		textlength = Len(displaytext)
 		Dim answer As Integer
 		Dim answer2 As Integer
-		striing = displaytext
+		searchtext = displaytext
 		letter = "E"
 		findlett()
 		answer = findletter
@@ -206,22 +206,22 @@ errortrap:
 	Private Sub pointassign(ByVal pointanswer) 'be changed to val(point...)
 		Dim position As Integer
 		Dim Surplus As String
-		position = wiidth
-		' A leading space, as Str leaves on positive numbers, is dropped, and wiidth and position
-		' shrink to match.
+		position = textlength
+		' A leading space, as Str leaves on positive numbers, is dropped, and textlength and
+		' position shrink to match.
 		If Microsoft.VisualBasic.Left(Display.Text, 1) = " " Then
-			Display.Text = Microsoft.VisualBasic.Right(Display.Text, wiidth - 1)
-			wiidth = wiidth - 1
+			Display.Text = Microsoft.VisualBasic.Right(Display.Text, textlength - 1)
+			textlength = textlength - 1
 			position = position - 1
 		End If
 		If pointanswer = 1 Then
 			callanswer2 = 0
-			striing = Display.Text
+			searchtext = Display.Text
 			letter = "."
 			findpos()
 			position = findposition
-			Display.Text = Microsoft.VisualBasic.Left(Display.Text, position - 1) & Microsoft.VisualBasic.Right(Display.Text, wiidth - position)
-			wiidth = wiidth - 1
+			Display.Text = Microsoft.VisualBasic.Left(Display.Text, position - 1) & Microsoft.VisualBasic.Right(Display.Text, textlength - position)
+			textlength = textlength - 1
 			position = position - 1
 		End If
 		Dim correctedlength As String
@@ -243,7 +243,7 @@ errortrap:
 			linethrees = correctedlength
 		End If
 		piece1 = Microsoft.VisualBasic.Left(Display.Text, AddThis)
-		Surplus = Microsoft.VisualBasic.Right(Display.Text, wiidth - AddThis)
+		Surplus = Microsoft.VisualBasic.Right(Display.Text, textlength - AddThis)
 		' For example, "1234567" gives piece1 "1", Surplus "234567" and exponent 6, so
 		' "1.234567E6"; "-1234567" gives "-1.234567E6".
 		Display.Text = piece1 & "." & Surplus & "E" & linethrees
@@ -256,7 +256,7 @@ errortrap:
 	''' until a second "." or any other character. In "total 12.5 kg" it is "12.5", at positions 7
 	''' to 10.
 	''' </summary>
-	Private Sub disnummemstng(ByVal addorsub)
+	Private Sub changememorynumber(ByVal addorsub)
 		Dim finalpos As Integer
 		Dim secondnonum As Integer
 		Dim lenof As Integer
@@ -349,8 +349,8 @@ errortrap:
 		End If
 	End Sub
 	''' <summary>
-	''' Uses the same scan as disnummemstng to show the first number in memory(memset). Memory text
-	''' with no digit is shown whole.
+	''' Uses the same scan as changememorynumber to show the first number in memory(memset). Memory
+	''' text with no digit is shown whole.
 	''' </summary>
 	Private Sub readmemory_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles readmemory.Click
 		Dim finalpos As Integer

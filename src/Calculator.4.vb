@@ -139,7 +139,7 @@ continuation2:
     End Sub
 
     Private Sub cnstntreverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cnstntreverse.Click
-        fixdecimal_Click()
+        fixdecimalplaces()
         ' This steps backwards through the ten-constant cycle, and "pi" wraps round to "rand".
         Select Case constants.Text
             Case "pi"
@@ -172,19 +172,19 @@ continuation2:
         On Error GoTo nofile
         ' A failure to open or to read the file reaches nofile, which closes it.
         FileOpen(2, "tapelist.txt", OpenMode.Input)
-        ' File layout: the last index vv, then a count added to overlongs, then entries 0 to vv.
-        Input(2, vv)
-        Dim bb As Integer
-        Input(2, bb)
-        overlongs = overlongs + bb
-        For i = 0 To vv
+        ' File layout: lastindex, then a count added to overlongs, then entries 0 to lastindex.
+        Input(2, lastindex)
+        Dim overlongcount As Integer
+        Input(2, overlongcount)
+        overlongs = overlongs + overlongcount
+        For i = 0 To lastindex
             ' Loaded entries are appended from the current tape position rw.
             Input(2, tapelist(rw + i))
         Next
         ' With no arguments FileClose closes every open file.
         FileClose()
         On Error GoTo 0
-        rw = rw + vv
+        rw = rw + lastindex
         scrollused = 1
         scrolopen()
         writeout()
@@ -255,7 +255,7 @@ nofile:
         End If
     End Sub
     Private Sub multipleregression_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles multipleregression.Click
-        fixdecimal_Click()
+        fixdecimalplaces()
         ' No more entries are taken once more than 1000 points are counted.
         If n > 1000 Then Exit Sub
         If Not Display.Text = "" Then
@@ -417,21 +417,21 @@ nofile:
                 scrolopen()
                 nudge = 1
                 processnumber(Str(a2))
-                Dim aver As String
-                aver = stump
+                Dim intercept2text As String
+                intercept2text = stump
 
                 processnumber(Str(stderr))
-                Dim aver3 As String
-                aver3 = stump
-                tapelist(rw) = " b=" & aver & " std.er.=" & aver3
+                Dim stderrtext As String
+                stderrtext = stump
+                tapelist(rw) = " b=" & intercept2text & " std.er.=" & stderrtext
                 writeout()
                 rw = rw + 1
                 scrolopen()
                 processnumber(Str(MulCoefDeterm))
-                Dim aver2 As String
-                aver2 = stump
+                Dim determtext As String
+                determtext = stump
 
-                tapelist(rw) = " mult.coef.determ.=" & aver2
+                tapelist(rw) = " mult.coef.determ.=" & determtext
                 writeout()
                 rw = rw + 1
                 scrolopen()
@@ -442,7 +442,7 @@ nofile:
 con3:
     End Sub
     Private Sub regression_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles regression.Click
-        fixdecimal_Click()
+        fixdecimalplaces()
         If n > 1000 Then Exit Sub
         If Not Display.Text = "" Then
             If Display.Text = "input X" Or Display.Text = "input Y" Then GoTo conti2
@@ -556,10 +556,10 @@ con3:
                 End If
                 a = ybar - (b * xbar)
                 processnumber(Str(b))
-                bb = stump
+                figuretext = stump
 
                 processnumber(Str(a))
-                aa = stump
+                intercepttext = stump
 
                 If (sumYsqrd - n * ybar ^ 2) <> 0 Then
                     ' This is regression SS / total SS, written as (a*sumY + b*sumXY - n*ybar^2) /
@@ -589,15 +589,15 @@ con3:
                 End If
 
 
-                tapelist(rw) = "m= " & bb & "   b= " & aa
+                tapelist(rw) = "m= " & figuretext & "   b= " & intercepttext
                 writeout()
                 rw = rw + 1
                 scrolopen()
                 nudge = 1
                 processnumber(Str(standarderror))
-                bb = stump
+                figuretext = stump
                 If n >= 3 Then
-                    tapelist(rw) = "std.er.= " & bb
+                    tapelist(rw) = "std.er.= " & figuretext
 
                 Else
                     ' With only two points a blank line is still written, so four result lines
@@ -609,16 +609,16 @@ con3:
                 scrolopen()
 
                 processnumber(Str(coefdeterm2))
-                bb = stump
+                figuretext = stump
 
-                tapelist(rw) = "coef.det.= " & bb
+                tapelist(rw) = "coef.det.= " & figuretext
                 writeout()
                 rw = rw + 1
                 scrolopen()
 
                 processnumber(Str(corCOEF))
-                bb = stump
-                tapelist(rw) = "cor.coef.= " & bb
+                figuretext = stump
+                tapelist(rw) = "cor.coef.= " & figuretext
                 writeout()
                 rw = rw + 1
                 scrolopen()
@@ -683,7 +683,7 @@ conti2:
             ' lockout makes the stored data print only once, the first time µ is reached.
             If showdata = 1 And lockout = 0 Then
                 For i = 1 To meancount
-                    tapelist(rw) = "+ " & meendata(i)
+                    tapelist(rw) = "+ " & meandata(i)
                     writeout()
                     rw = rw + 1
                     scrolopen()

@@ -141,7 +141,7 @@ Partial Friend Class Calculator
 					Call processnumber(Str(CDbl(memory(memset)) + CDbl(Display.Text)))
 					memory(memset) = stump
 				Else
-					Call disnummemstng("add")
+					Call changememorynumber("add")
 				End If
 				
 			End If
@@ -221,7 +221,7 @@ errortrap:
 					
 					memory(memset) = stump
 				Else
-					Call disnummemstng("sub")
+					Call changememorynumber("sub")
 				End If
 				
 			End If
@@ -248,9 +248,9 @@ errortrap:
 				operationexecute = 0
 				digitcount = 1
 				callanswer = 0
-				' findlett reads striing and letter and answers in findletter, so these must be
+				' findlett reads searchtext and letter and answers in findletter, so these must be
 				' set right before the call.
-				striing = Display.Text
+				searchtext = Display.Text
 				letter = "E"
 				Call findlett()
 				callanswer = findletter
@@ -318,7 +318,7 @@ errortrap:
 		Dim disp As String
 		Dim disp2 As String
 		
-		striing = Display.Text
+		searchtext = Display.Text
 		callanswer2 = 0
 		letter = "E"
 		Call findpos()
@@ -364,7 +364,7 @@ errortrap:
 	''' </summary>
 	Private Sub constants_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles constants.Click
 		
-		Call fixdecimal_Click()
+		Call fixdecimalplaces()
 		
 		
 		If eror = 0 Then
@@ -559,21 +559,21 @@ errortrap:
 			Else
 				
 				' With a pending operation, percent makes the second operand and then runs equals.
-				' For example, 200 + 10% gives a second operand of 20. precent (1 for *, 2 for +
+				' For example, 200 + 10% gives a second operand of 20. percentmode (1 for *, 2 for +
 				' or -, 3 for /) tells equal_Click which form was used.
 				If operation = "*" Then
 					secondnumber = CDbl(Display.Text) / 100
-					precent = 1
+					percentmode = 1
 				End If
 				
 				If operation = "+" Or operation = "-" Then
 					secondnumber = firstnumber * CDbl(Display.Text) / 100
-					precent = 2
+					percentmode = 2
 				End If
 				
 				If operation = "/" Then
 					secondnumber = CDbl(Display.Text) / 100
-					precent = 3
+					percentmode = 3
 				End If
 				
 				Call equal_Click(equal, New System.EventArgs())
@@ -743,7 +743,7 @@ errortrap:
 	
 	Private Sub clear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles clear.Click
 		
-		iii = 0
+		dmsplacesset = 0
 		lockout = 0
 		n = 0
 		rgon = 0
@@ -811,7 +811,7 @@ errortrap:
 			operation = "/"
 			directed = 0
 		Else
-			Call allfunck_Click()
+			Call operatorkey()
 		End If
 		
 	End Sub
@@ -825,7 +825,7 @@ errortrap:
 	
 	Private Sub squareroot_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles squareroot.Click
 		
-		Call fixdecimal_Click()
+		Call fixdecimalplaces()
 		
 		If operation = "i" Then
 			
@@ -916,7 +916,7 @@ errortrap:
 	
 	Private Sub inverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles inverse.Click
 		
-		Call fixdecimal_Click()
+		Call fixdecimalplaces()
 		
 		If operation = "i" Then
 			
@@ -1024,7 +1024,7 @@ errortrap:
 			operation = "-"
 			directed = 0
 		Else
-			Call allfunck_Click()
+			Call operatorkey()
 		End If
 		
 	End Sub
@@ -1062,7 +1062,7 @@ errortrap:
 			operation = "*"
 			directed = 0
 		Else
-			Call allfunck_Click()
+			Call operatorkey()
 		End If
 		
 	End Sub

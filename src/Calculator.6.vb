@@ -6,7 +6,7 @@ Partial Friend Class Calculator
 	
 	Private Sub trigfunction_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles trigfunction.Click
 		
-		Call fixdecimal_Click()
+		Call fixdecimalplaces()
 		
 		response = 0
 		response = qualify(Display.Text)
@@ -365,7 +365,7 @@ Partial Friend Class Calculator
 	Private Sub Conversion_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Conversion.Click
 		Dim factorial As Double
 		
-		Call fixdecimal_Click()
+		Call fixdecimalplaces()
 		
 		response = 0
 		response = qualify(Display.Text)
@@ -458,9 +458,9 @@ Partial Friend Class Calculator
 				minutes = Fix(fractionaldegrees * 60)
 				fractionalminutes = (fractionaldegrees * 60) - minutes
 				'set precision to 2 decimal places the first time it is used. if change precision then it's different
-				If iii = 0 Then
+				If dmsplacesset = 0 Then
 					Decimalplaces.Text = 2
-					iii = 1
+					dmsplacesset = 1
 				End If
 				' Seconds are rounded to the Decimalplaces setting. Display.Text is left as the
 				' input.

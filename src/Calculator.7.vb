@@ -189,7 +189,7 @@ Partial Friend Class Calculator
 		End Select
 	End Sub
 	Private Sub X2function_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles X2function.Click
-		Call fixdecimal_Click()
+		Call fixdecimalplaces()
 		If operation = "i" Then Exit Sub
 		If scrll <> 0 Then
 			scrll = -1
@@ -250,7 +250,7 @@ Partial Friend Class Calculator
 		If eror <> 0 Then Exit Sub
 		' A result from Str has a leading space, which is dropped so the result is negated too.
 		Display.Text = Trim(Display.Text)
-		wiidth = Len(Display.Text)
+		textlength = Len(Display.Text)
 		' A leading "." gets a "0" so it compares as a number. For example ".5" becomes "0.5" and
 		' goes to the Is > "0" branch, giving "-0.5". Without it, ".5" would lose its first
 		' character and become "5".
@@ -261,7 +261,7 @@ Partial Friend Class Calculator
 		Select Case Display.Text
 			Case "0"
 				If VB.Left(Display.Text, 1) = "-" Then
-					Display.Text = VB.Right(Display.Text, wiidth - 1)
+					Display.Text = VB.Right(Display.Text, textlength - 1)
 				Else
 					Display.Text = "-" & Display.Text
 				End If
@@ -272,7 +272,7 @@ Partial Friend Class Calculator
 			Case Is > "0"
 				Display.Text = "-" & Display.Text
 			Case Is < "0"
-				Display.Text = VB.Right(Display.Text, wiidth - 1)
+				Display.Text = VB.Right(Display.Text, textlength - 1)
 			Case "-"
 				Display.Text = ""
 			Case "-."
@@ -301,7 +301,7 @@ Partial Friend Class Calculator
 		' data sits at indexes 1 to meancount.
 		If meancount <> Nothing Then
 			For i = 1 To meancount
-				PrintLine(1, (meendata(i)))
+				PrintLine(1, (meandata(i)))
 			Next i
 		End If
 		PrintLine(1, n1)
@@ -329,7 +329,7 @@ Partial Friend Class Calculator
 		PrintLine(1, m)
 		PrintLine(1, Decimalplaces.Text)
 		PrintLine(1, firstnumber)
-		PrintLine(1, meen)
+		PrintLine(1, meanvalue)
 		PrintLine(1, sumdeviations)
 		PrintLine(1, runningtotal)
 		' An empty operation is saved as "z" so this line is never blank.
@@ -356,7 +356,7 @@ Partial Friend Class Calculator
 		PrintLine(1, secondnumberc)
 		PrintLine(1, answerc)
 		PrintLine(1, ebox.Visible)
-		PrintLine(1, meen)
+		PrintLine(1, meanvalue)
 		FileClose()
 		End
 none:

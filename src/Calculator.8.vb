@@ -21,7 +21,7 @@ Partial Friend Class Calculator
 		PrintLine(1, meancount)
 		If meancount <> 0 Then
 			For i = 1 To meancount
-				PrintLine(1, meendata(i))
+				PrintLine(1, meandata(i))
 			Next 
 		End If
 		PrintLine(1, n1)
@@ -48,7 +48,7 @@ Partial Friend Class Calculator
 		PrintLine(1, m)
 		PrintLine(1, Decimalplaces.Text)
 		PrintLine(1, firstnumber)
-		PrintLine(1, meen)
+		PrintLine(1, meanvalue)
 		PrintLine(1, sumdeviations)
 		PrintLine(1, runningtotal)
 		' An empty operation is saved as "z" so the field is never blank. loadLoad_Click turns "z"
@@ -79,7 +79,7 @@ Partial Friend Class Calculator
 		
 		PrintLine(1, answerc)
 		PrintLine(1, ebox.Visible)
-		PrintLine(1, meen)
+		PrintLine(1, meanvalue)
 		FileClose()
 		Exit Sub
 ebror: 
@@ -103,7 +103,7 @@ ebror:
 		Input(1, meancount)
 		If meancount <> 0 Then
 			For i = 1 To meancount
-				Input(1, meendata(i))
+				Input(1, meandata(i))
 			Next 
 		End If
 		Input(1, n1)
@@ -129,7 +129,7 @@ ebror:
 		Input(1, m)
 		Input(1, Decimalplaces.Text)
 		Input(1, firstnumber)
-		Input(1, meen)
+		Input(1, meanvalue)
 		Input(1, sumdeviations)
 		Input(1, runningtotal)
 		
@@ -161,7 +161,7 @@ ebror:
 		Input(1, secondnumberc)
 		Input(1, answerc)
 		Input(1, ebox.Visible)
-		Input(1, meen)
+		Input(1, meanvalue)
 		FileClose()
 		On Error GoTo 0
 		' Mark regression data as present when the loaded counts are nonzero.
@@ -251,13 +251,13 @@ loaderror:
 			directed = 0
 			Exit Sub
 		End If
-		Call allfunck_Click()
+		Call operatorkey()
 		
 	End Sub
 	
 	
 	Private Sub writeout()
-		Dim lima As Integer
+		Dim halfdropped As Integer
 		
 		' Clamp rw so the window never reads past index 9950 of tapelist.
 		If rw >= 9950 Then
@@ -269,38 +269,38 @@ loaderror:
 		inck = 0
 		If topp < 0 Then topp = 0
 		' Walk back from the newest entry. Each overlong line needs two rows, so topp moves down
-		' to keep the window at 24 rows. lima = 1 means the top entry's first half is dropped.
+		' to keep the window at 24 rows. halfdropped = 1 means the top entry's first half is dropped.
 		For i = rw To topp Step -1
-			wiidth = Len(tapelist(i))
-			If wiidth > cover Then
+			textlength = Len(tapelist(i))
+			If textlength > cover Then
 				inck = inck + 1
 				If rw + inck > 23 Then
 					topp = topp + 1
 				End If
 			End If
 			If i <= topp Then
-				lima = 0
+				halfdropped = 0
 				If i < topp Then
-					lima = 1
+					halfdropped = 1
 					topp = topp - 1
 				End If
 				Exit For
 			End If
 		Next 
 		For i = topp To rw
-			wiidth = Len(tapelist(i))
-			If wiidth > cover Then
-				If i = topp And lima = 1 Then
+			textlength = Len(tapelist(i))
+			If textlength > cover Then
+				If i = topp And halfdropped = 1 Then
 				Else
 					papertape.Items.Add(VB.Left(tapelist(i), cover))
 				End If
 				spacer = ""
 				' The spacer pads the second row so its tail ends at column cover. Example: a
 				' 35-character entry shows its first 27 characters, then 19 spaces and the last 8.
-				For j = 1 To cover - (wiidth - cover)
+				For j = 1 To cover - (textlength - cover)
 					spacer = spacer & " "
 				Next 
-				papertape.Items.Add(spacer & VB.Right(tapelist(i), wiidth - cover))
+				papertape.Items.Add(spacer & VB.Right(tapelist(i), textlength - cover))
 			Else
 				papertape.Items.Add(tapelist(i))
 			End If
@@ -310,8 +310,8 @@ loaderror:
 	Private Sub scrolopen()
 		On Error GoTo ebror
 		If scrollused = 0 Then
-			wiidth = Len(tapelist(rw - 1))
-			If wiidth > 27 Then
+			textlength = Len(tapelist(rw - 1))
+			If textlength > 27 Then
 				overlongs = overlongs + 1
 			End If
 		End If
@@ -335,34 +335,34 @@ ebror:
 		Dim newestoverlong As Short
 		Dim clamped As Short
 		Dim Value As Integer
-		Dim kitkat As Integer
+		Dim newestshown As Integer
 		
 		Value = Scrolltape.Value
 		togle = 0
 		halfdropped = 0
 		newestoverlong = 0
 		clamped = 0
-		' Redraw only when the tape is longer than the window. Value is 0 or negative. kitkat is
-		' the newest entry shown, counted back from rw - 1 by Value.
+		' Redraw only when the tape is longer than the window. Value is 0 or negative. newestshown is
+		' the index of the newest entry shown, counted back from rw - 1 by Value.
 		If rw + inck > 24 Then
 			inck = 0
 			cover = 27
 			papertape.Items.Clear()
 			topp = rw - 1 - 23 + (Value)
-			kitkat = rw - 1 + Value
+			newestshown = rw - 1 + Value
 			' clamped records that the window was clamped to the top of the tape.
 			If topp < 0 Then
 				topp = 0
 				clamped = 1
 			End If
-			For i = kitkat To topp Step -1
-				wiidth = Len(tapelist(i))
-				If wiidth > cover Then
-					If i = kitkat Then
+			For i = newestshown To topp Step -1
+				textlength = Len(tapelist(i))
+				If textlength > cover Then
+					If i = newestshown Then
 						newestoverlong = 1
 					End If
 					inck = inck + 1
-					If kitkat + inck > 23 Then
+					If newestshown + inck > 23 Then
 						topp = topp + 1
 					End If
 				End If
@@ -378,27 +378,27 @@ ebror:
 			If topp = 0 And clamped = 1 Then
 				togle = 1
 			End If
-			For i = topp To kitkat
-				wiidth = Len(tapelist(i))
-				If wiidth > cover Then
+			For i = topp To newestshown
+				textlength = Len(tapelist(i))
+				If textlength > cover Then
 					If i = topp And halfdropped = 1 Then
 					Else
 						papertape.Items.Add(VB.Left(tapelist(i), cover))
 					End If
 					spacer = ""
-					For j = 1 To cover - (wiidth - cover)
+					For j = 1 To cover - (textlength - cover)
 						spacer = spacer & " "
 					Next 
-					papertape.Items.Add(spacer & VB.Right(tapelist(i), wiidth - cover))
+					papertape.Items.Add(spacer & VB.Right(tapelist(i), textlength - cover))
 				Else
 					papertape.Items.Add(tapelist(i))
 				End If
 			Next 
-			If togle = 1 And (kitkat - topp + inck) < 23 Then
-				papertape.Items.Add(VB.Left(tapelist(kitkat + 1), cover))
+			If togle = 1 And (newestshown - topp + inck) < 23 Then
+				papertape.Items.Add(VB.Left(tapelist(newestshown + 1), cover))
 			End If
 		End If
-		If togle = 1 And kitkat - topp + inck < 23 Then
+		If togle = 1 And newestshown - topp + inck < 23 Then
 			Scrolltape.Minimum = Scrolltape.Minimum - 1
 			togle = 0
 		End If
@@ -506,7 +506,7 @@ ebror:
 	End Sub
 	
 	Private Sub ythpower_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ythpower.Click
-		fixdecimal_Click()
+		fixdecimalplaces()
 		If operation = "i" Then
 			Exit Sub
 		End If

@@ -31,13 +31,13 @@ Partial Class Calculator
 			End If
 			' Saved so constant mode can put firstnumber back at the end, because the operation
 			' overwrites it.
-			fntrap = firstnumber
-			fntrapc = firstnumberc
+			keptfirstnumber = firstnumber
+			keptfirstnumberc = firstnumberc
 			DT = firstnumber
 			answerc = firstnumberc
 			If eror = 0 Then
 				If opec = 1 Then
-					If precent = 0 Then
+					If percentmode = 0 Then
 						secondnumber = Display.Text
 					End If
 					' The Decimal copy is kept only up to 1e15 in magnitude. Beyond that, 0 is
@@ -45,15 +45,15 @@ Partial Class Calculator
 					If Math.Abs(CDbl(Display.Text)) <= 1e+15 Then
 						secondnumberc = CDec(Display.Text)
 						' The percent key has already made the second operand.
-						If precent <> 0 Then secondnumberc = CDec(secondnumber)
+						If percentmode <> 0 Then secondnumberc = CDec(secondnumber)
 					Else
 						secondnumberc = 0
 					End If
 					' When a closing bracket or preprint has already put the operand on the tape,
-					' digitcount is parked in gg so the tape line is skipped. It is restored below
-					' so the arithmetic still runs.
+					' digitcount is parked in parkeddigitcount so the tape line is skipped. It is restored
+					' below so the arithmetic still runs.
 					If closepare = 1 Or preprint = 1 Then
-						gg = digitcount
+						parkeddigitcount = digitcount
 						digitcount = 0
 					End If
 					If digitcount <> 0 Then
@@ -67,10 +67,10 @@ Partial Class Calculator
 						End If
 						processnumber(Str(secondnumber))
 						runner2 = stump
-						If precent = 2 Then
+						If percentmode = 2 Then
 							memred = "%    (= " & runner2 & ")"
 						End If
-						If precent = 1 Then
+						If percentmode = 1 Then
 							memred = "%"
 						End If
 						If memread = 1 Then
@@ -88,17 +88,17 @@ Partial Class Calculator
 							' firstnumber holds the running sum of earlier entries. For a sum of
 							' 12 from three entries and a new entry of 6, the mean is 18 / 4 =
 							' 4.5.
-							meen = (firstnumber + Display.Text) / meancount
+							meanvalue = (firstnumber + Display.Text) / meancount
 							firstnumbersquared = firstnumbersquared + (CDbl(Display.Text) ^ 2)
 							' The RMS is the root of the mean of the squares. For 3 and 4 it is
 							' sqrt(25 / 2), about 3.54.
-							meensqrd = ((firstnumbersquared / meancount) ^ 0.5)
+							rms = ((firstnumbersquared / meancount) ^ 0.5)
 							If getmean = 1 Then
-								processnumber(Str(meen))
+								processnumber(Str(meanvalue))
 								memred = "   (µ = " & stump & ")"
 							End If
 							If getmean = 4 Then
-								processnumber(Str(meensqrd))
+								processnumber(Str(rms))
 								memred = "   (rms = " & stump & ")"
 							End If
 						End If
@@ -106,9 +106,9 @@ Partial Class Calculator
 							' Sum of squared deviations: the current entry plus the meancount-1
 							' earlier entries, read back from the tape lines rw-1 down to
 							' rw-meancount+1. Those lines must still begin with their values.
-							sumdeviations = ((meen - Display.Text) ^ 2)
+							sumdeviations = ((meanvalue - Display.Text) ^ 2)
 							For i = rw - 1 To rw - meancount + 1 Step -1
-								sumdeviations = sumdeviations + ((Val(tapelist(i)) - meen) ^ 2)
+								sumdeviations = sumdeviations + ((Val(tapelist(i)) - meanvalue) ^ 2)
 							Next i
 							' Population figures divide by n and sample figures by n-1. For 2 and
 							' 4 the mean is 3 and the sum is 2, so the population variance is 1
@@ -159,11 +159,11 @@ Partial Class Calculator
 					
 					If operation = "+" Or operation = "-" Or operation = ")" Or operation = "*" Or operation = "/" Or operation = "^" Or operation = "i" Then
 						If closepare = 1 Or preprint = 1 Then
-							digitcount = gg
+							digitcount = parkeddigitcount
 						End If
 						If digitcount > 0 Then
 							If chkcurrency.Text = "Real" Then
-								dtdt = 1
+								computed = 1
 								If operation = "*" Then
 									DT = firstnumber * secondnumber
 								End If
@@ -196,7 +196,7 @@ Partial Class Calculator
 									End If
 								End If
 							Else
-								dtdt = 1
+								computed = 1
 								If operation = "*" Then
 									answerc = firstnumberc * secondnumberc
 								End If
@@ -229,10 +229,10 @@ Partial Class Calculator
 						End If
 					End If
 					' Nothing was computed, so the keyed value becomes the result.
-					If DT = 0 And dtdt = 0 Then
+					If DT = 0 And computed = 0 Then
 						DT = Display.Text
 					End If
-					dtdt = 0
+					computed = 0
 					If chkcurrency.Text = "Real" Then
 						' And binds tighter than Or. With no interest rate, values above a million
 						' (below 1e15) and non-zero magnitudes under 0.01 go to formator. Everything
@@ -255,7 +255,7 @@ Partial Class Calculator
 						tapelist(rw) = "   -----------"
 						rw = rw + 1
 						scrolopen()
-						If precent = 3 Then
+						If percentmode = 3 Then
 							memred = " %"
 						Else
 							memred = ""
@@ -273,7 +273,7 @@ Partial Class Calculator
 						rw = rw + 1
 						scrolopen()
 						If getmean = 1 Then
-							Display.Text = Str(meen)
+							Display.Text = Str(meanvalue)
 						End If
 						If getmean = 2 Then
 							Display.Text = Str(samplevariance)
@@ -282,7 +282,7 @@ Partial Class Calculator
 							Display.Text = Str(samplestddev)
 						End If
 						If getmean = 4 Then
-							Display.Text = Str(meensqrd)
+							Display.Text = Str(rms)
 						End If
 						memred = ""
 						front = ""
@@ -308,7 +308,7 @@ Partial Class Calculator
 							operation = ""
 							digitcount = 0
 							rate = 0
-							precent = 0
+							percentmode = 0
 							openforinterest = 0
 						End If
 						
@@ -324,13 +324,13 @@ Partial Class Calculator
 				preprint = 0
 				sumdeviations = 0
 				meancount = 0
-				meen = 0
+				meanvalue = 0
 				equalsign = 1
 				expbox()
 			End If
 			If konstanttrap = 1 Then
-				firstnumber = fntrap
-				firstnumberc = fntrapc
+				firstnumber = keptfirstnumber
+				firstnumberc = keptfirstnumberc
 				operationexecute = 1
 				closekonstant = 1
 			End If
@@ -367,7 +367,7 @@ Partial Class Calculator
 		stackdigitcount(stackpost) = dcount
 		stackop(stackpost) = operation
 		stackfirst(stackpost) = firstnumber
-		' oppar = 1 means no operator key has run since the bracket opened. allfunck clears it,
+		' oppar = 1 means no operator key has run since the bracket opened. operatorkey clears it,
 		' and CP_Click chooses its action from it.
 		oppar = 1
 		Display.Text = 0
@@ -416,7 +416,7 @@ Partial Class Calculator
 		stackpost = stackpost - 1
 	End Sub
 	
-	Private Sub fixdecimal_Click()
+	Private Sub fixdecimalplaces()
 		' Math.Round accepts at most 15 digits, so the setting is capped there.
 		Decimalplaces.Text = CStr(CDbl(Decimalplaces.Text))
 		If CDbl(Decimalplaces.Text) > 15 Then
@@ -424,8 +424,8 @@ Partial Class Calculator
 		End If
 	End Sub
 
-	Private Sub allfunck_Click()
-		Call fixdecimal_Click()
+	Private Sub operatorkey()
+		Call fixdecimalplaces()
 		response = 0
 		response = qualify(Display.Text)
 		If response = 0 Then
@@ -453,24 +453,24 @@ Partial Class Calculator
 			End If
 			' meancount counts every entry. The mean and deviation figures below use it as n.
 			meancount = meancount + 1
-			meendata(meancount) = Display.Text
+			meandata(meancount) = Display.Text
 			If (getmean = 1 Or getmean = 2 Or getmean = 3 Or getmean = 4) And opp = 1 Then
-				meen = (firstnumber + Display.Text) / meancount
+				meanvalue = (firstnumber + Display.Text) / meancount
 				firstnumbersquared = firstnumbersquared + (CDbl(Display.Text) ^ 2)
-				meensqrd = ((firstnumbersquared / meancount) ^ 0.5)
+				rms = ((firstnumbersquared / meancount) ^ 0.5)
 				If getmean = 1 Then
-					processnumber(Str(meen))
+					processnumber(Str(meanvalue))
 					memred = "   (µ = " & stump & ")"
 				End If
 				If getmean = 4 Then
-					processnumber(Str(meensqrd))
+					processnumber(Str(rms))
 					memred = "   (rms = " & stump & ")"
 				End If
 			End If
 			If (getmean = 2 Or getmean = 3) And opp = 1 Then
-				sumdeviations = ((meen - Display.Text) ^ 2)
+				sumdeviations = ((meanvalue - Display.Text) ^ 2)
 				For i = rw - 1 To rw - meancount + 1 Step -1
-					sumdeviations = sumdeviations + ((Val(tapelist(i)) - meen) ^ 2)
+					sumdeviations = sumdeviations + ((Val(tapelist(i)) - meanvalue) ^ 2)
 				Next i
 				variance = sumdeviations / (meancount)
 				If meancount > 1 Then
@@ -504,18 +504,18 @@ Partial Class Calculator
 				tapelist(rw) = "   " & Display.Text & memred
 			Else
 				If opp = 1 Then
-					zzz = "+ "
+					opsymbol = "+ "
 				End If
 				If opp = 2 Then
-					zzz = "- "
+					opsymbol = "- "
 				End If
 				If opp = 3 Then
-					zzz = "* "
+					opsymbol = "* "
 				End If
 				If opp = 4 Then
-					zzz = "÷ "
+					opsymbol = "÷ "
 				End If
-				tapelist(rw) = zzz & Display.Text & memred
+				tapelist(rw) = opsymbol & Display.Text & memred
 				If (getmean = 1 Or getmean = 2 Or getmean = 3 Or getmean = 4) And opp = 1 Then
 					tapelist(rw - 1) = tapeback
 					tapeback = ""
@@ -625,23 +625,23 @@ errout1:
 		Exit Sub
 	End Sub
 	Private Sub findlett()
-		length = Len(striing)
+		length = Len(searchtext)
 		findletter = 0
 		answer = 0
 		For i = 1 To length
-			If (Mid(striing, i, 1)) = letter Then
+			If (Mid(searchtext, i, 1)) = letter Then
 				answer = 1
 			End If
 			findletter = answer
 		Next i
 	End Sub
 	Private Sub findpos()
-		length = Len(striing)
+		length = Len(searchtext)
 		findposition = 0
 		answer = 0
 		' Returns the position of the last match, or 0 when there is none.
 		For i = 1 To length
-			If (Mid(striing, i, 1)) = letter Then
+			If (Mid(searchtext, i, 1)) = letter Then
 				answer = i
 			End If
 			findposition = answer
@@ -661,8 +661,8 @@ errout1:
 			PTitem = VB.Right(PTitem, PTlength - 1)
 		End If
 		
-		striing = PTitem
-		PTlength = Len(striing)
+		searchtext = PTitem
+		PTlength = Len(searchtext)
 		
 		callanswer = 0
 		letter = "$"
@@ -674,13 +674,13 @@ errout1:
 			Call findpos()
 			callanswer3 = findposition
 			' The "$" at its last position is removed, keeping the text on both sides.
-			striing1 = VB.Left(striing, callanswer3 - 1)
-			striing2 = VB.Right(striing, PTlength - callanswer3)
-			PTitem = striing1 & striing2
+			lefttext = VB.Left(searchtext, callanswer3 - 1)
+			righttext = VB.Right(searchtext, PTlength - callanswer3)
+			PTitem = lefttext & righttext
 		End If
 		
-		striing = PTitem
-		PTlength = Len(striing)
+		searchtext = PTitem
+		PTlength = Len(searchtext)
 		
 		callanswer = 0
 		letter = "="

@@ -97,7 +97,7 @@ Partial Friend Class Calculator
     Dim scrollused As Integer
     Dim clicknumber As Integer
     Dim noexit As Integer
-    Dim wiidth As Integer
+    Dim textlength As Integer
     Dim inck As Integer
     Dim cover As Integer
     Dim equalsign As Integer
@@ -118,15 +118,15 @@ Partial Friend Class Calculator
     Dim answer As Short
     Dim PTitem As String
     Dim PTlength As Short
-    Dim striing1 As String
-    Dim striing2 As String
+    Dim lefttext As String
+    Dim righttext As String
     Dim myfile As String
     Dim savver As String
     Dim stump As String
     Dim store As String
     Dim spaces As String
-    Dim zzz As String
-    Dim striing As String
+    Dim opsymbol As String
+    Dim searchtext As String
     Dim letter As String
     Dim rrr As Short
     Dim findletter As Short
@@ -152,7 +152,7 @@ Partial Friend Class Calculator
     Dim replay2 As Short
     Dim random As Short
     Dim m As Short
-    Dim iii As Short
+    Dim dmsplacesset As Short
     Dim showdata As Short
     Dim lockout As Short
     Dim blocker As Short
@@ -180,9 +180,9 @@ Partial Friend Class Calculator
     Dim b2 As Double
     Dim a2 As Double
     Dim X1 As Double
-    Dim vv As Short
+    Dim lastindex As Short
     ''' <summary>
-    ''' The VB bound is the highest index, so each data array here and meendata holds 1006 elements,
+    ''' The VB bound is the highest index, so each data array here and meandata holds 1006 elements,
     ''' indexes 0 to 1005. Index 1006 throws IndexOutOfRangeException.
     ''' </summary>
     Dim Xinput(1005) As String
@@ -195,7 +195,7 @@ Partial Friend Class Calculator
     Dim XX2input As String
     Dim Y2input(1005) As String
     Dim YY2input As String
-    Dim meendata(1005) As Double
+    Dim meandata(1005) As Double
     Dim nn As Single
     ''' <summary>
     ''' Short holds values up to 32,767, which covers the 1006-slot data arrays.
@@ -203,8 +203,8 @@ Partial Friend Class Calculator
     Dim n As Short
     Dim n1 As Short
     Dim n2 As Short
-    Dim fntrap As Double
-    Dim fntrapc As Decimal
+    Dim keptfirstnumber As Double
+    Dim keptfirstnumberc As Decimal
     Dim closekonstant As Short
     Dim triganswer As Double
     Dim nxtvariable As Double
@@ -252,8 +252,8 @@ Partial Friend Class Calculator
     ''' The tape buffer holds 10001 entries, indexes 0 to 10000.
     ''' </summary>
     Dim tapelist(10000) As String
-    Dim meen As Double
-    Dim meensqrd As Double
+    Dim meanvalue As Double
+    Dim rms As Double
     Dim sumdeviations As Double
     Dim variance As Double
     Dim stddev As Double
@@ -273,9 +273,9 @@ Partial Friend Class Calculator
     Dim memread As Short
     Dim memred As String
     Dim front As String
-    Dim gg As Short
+    Dim parkeddigitcount As Short
     Dim ythpwr As Short
-    Dim precent As Short
+    Dim percentmode As Short
     Dim principle As Decimal
     Dim principal As Decimal
     Dim rate As Decimal
@@ -291,7 +291,7 @@ Partial Friend Class Calculator
     Dim konstanttrap As Short
     Dim standarderror As Double
     Dim sumDevsY As Double
-    Dim dtdt As Short
+    Dim computed As Short
     Dim oppar As Short
     ''' <summary>
     ''' These six stack arrays share the bound 20, giving 21 slots each, indexes 0 to 20. An index
@@ -309,8 +309,8 @@ Partial Friend Class Calculator
     Dim y As Double
     Dim a As Double
     Dim b As Double
-    Dim aa As String
-    Dim bb As String
+    Dim intercepttext As String
+    Dim figuretext As String
     Dim corCOEF As Double
     Dim coefdeterm As Double
     Dim coefdeterm2 As Double
