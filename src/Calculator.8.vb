@@ -265,16 +265,16 @@ loaderror:
 		End If
 		papertape.Items.Clear()
 		topp = rw - 23
-		cover = 27
-		inck = 0
+		tapewidth = 27
+		overlongsshown = 0
 		If topp < 0 Then topp = 0
 		' Walk back from the newest entry. Each overlong line needs two rows, so topp moves down
 		' to keep the window at 24 rows. halfdropped = 1 means the top entry's first half is dropped.
 		For i = rw To topp Step -1
 			textlength = Len(tapelist(i))
-			If textlength > cover Then
-				inck = inck + 1
-				If rw + inck > 23 Then
+			If textlength > tapewidth Then
+				overlongsshown = overlongsshown + 1
+				If rw + overlongsshown > 23 Then
 					topp = topp + 1
 				End If
 			End If
@@ -289,18 +289,18 @@ loaderror:
 		Next 
 		For i = topp To rw
 			textlength = Len(tapelist(i))
-			If textlength > cover Then
+			If textlength > tapewidth Then
 				If i = topp And halfdropped = 1 Then
 				Else
-					papertape.Items.Add(VB.Left(tapelist(i), cover))
+					papertape.Items.Add(VB.Left(tapelist(i), tapewidth))
 				End If
 				spacer = ""
-				' The spacer pads the second row so its tail ends at column cover. Example: a
+				' The spacer pads the second row so its tail ends at column tapewidth. Example: a
 				' 35-character entry shows its first 27 characters, then 19 spaces and the last 8.
-				For j = 1 To cover - (textlength - cover)
+				For j = 1 To tapewidth - (textlength - tapewidth)
 					spacer = spacer & " "
 				Next 
-				papertape.Items.Add(spacer & VB.Right(tapelist(i), textlength - cover))
+				papertape.Items.Add(spacer & VB.Right(tapelist(i), textlength - tapewidth))
 			Else
 				papertape.Items.Add(tapelist(i))
 			End If
@@ -344,9 +344,9 @@ ebror:
 		clamped = 0
 		' Redraw only when the tape is longer than the window. Value is 0 or negative. newestshown is
 		' the index of the newest entry shown, counted back from rw - 1 by Value.
-		If rw + inck > 24 Then
-			inck = 0
-			cover = 27
+		If rw + overlongsshown > 24 Then
+			overlongsshown = 0
+			tapewidth = 27
 			papertape.Items.Clear()
 			topp = rw - 1 - 23 + (Value)
 			newestshown = rw - 1 + Value
@@ -357,12 +357,12 @@ ebror:
 			End If
 			For i = newestshown To topp Step -1
 				textlength = Len(tapelist(i))
-				If textlength > cover Then
+				If textlength > tapewidth Then
 					If i = newestshown Then
 						newestoverlong = 1
 					End If
-					inck = inck + 1
-					If newestshown + inck > 23 Then
+					overlongsshown = overlongsshown + 1
+					If newestshown + overlongsshown > 23 Then
 						topp = topp + 1
 					End If
 				End If
@@ -374,31 +374,31 @@ ebror:
 					Exit For
 				End If
 			Next 
-			Scrolltape.Minimum = -(rw + overlongs - (overlongs - inck) - 24)
+			Scrolltape.Minimum = -(rw + overlongs - (overlongs - overlongsshown) - 24)
 			If topp = 0 And clamped = 1 Then
 				togle = 1
 			End If
 			For i = topp To newestshown
 				textlength = Len(tapelist(i))
-				If textlength > cover Then
+				If textlength > tapewidth Then
 					If i = topp And halfdropped = 1 Then
 					Else
-						papertape.Items.Add(VB.Left(tapelist(i), cover))
+						papertape.Items.Add(VB.Left(tapelist(i), tapewidth))
 					End If
 					spacer = ""
-					For j = 1 To cover - (textlength - cover)
+					For j = 1 To tapewidth - (textlength - tapewidth)
 						spacer = spacer & " "
 					Next 
-					papertape.Items.Add(spacer & VB.Right(tapelist(i), textlength - cover))
+					papertape.Items.Add(spacer & VB.Right(tapelist(i), textlength - tapewidth))
 				Else
 					papertape.Items.Add(tapelist(i))
 				End If
 			Next 
-			If togle = 1 And (newestshown - topp + inck) < 23 Then
-				papertape.Items.Add(VB.Left(tapelist(newestshown + 1), cover))
+			If togle = 1 And (newestshown - topp + overlongsshown) < 23 Then
+				papertape.Items.Add(VB.Left(tapelist(newestshown + 1), tapewidth))
 			End If
 		End If
-		If togle = 1 And newestshown - topp + inck < 23 Then
+		If togle = 1 And newestshown - topp + overlongsshown < 23 Then
 			Scrolltape.Minimum = Scrolltape.Minimum - 1
 			togle = 0
 		End If

@@ -98,8 +98,8 @@ Partial Friend Class Calculator
     Dim clicknumber As Integer
     Dim noexit As Integer
     Dim textlength As Integer
-    Dim inck As Integer
-    Dim cover As Integer
+    Dim overlongsshown As Integer
+    Dim tapewidth As Integer
     Dim equalsign As Integer
     Dim spacer As String = ""
     Dim overlongs As Integer
