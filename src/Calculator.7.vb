@@ -301,7 +301,7 @@ Partial Friend Class Calculator
 		' data sits at indexes 1 to meancount.
 		If meancount <> Nothing Then
 			For i = 1 To meancount
-				PrintLine(1, (meandata(i)))
+				PrintLine(1, meandata(i))
 			Next i
 		End If
 		PrintLine(1, n1)
